@@ -1,0 +1,5 @@
+Namespace QuateRa
+Public Class Utils
+    Public Shared esReposta As Boolean = False
+End Class
+End Namespace
