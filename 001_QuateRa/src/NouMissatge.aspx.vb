@@ -84,11 +84,11 @@ Public Class NouMissatge
     Public Sub EnviarMissatge()
         Try
             'si li passem una variable de sessió que indica que és una resposta li hem d'enviar també l'id del missatge que ha generat la resposta, que és el que conté la variable de sessió 
-            If esReposta Then
+            If Utils.esReposta Then
                 ' The reply is recorded against the selected message before the new message is
                 ' created. The flag is then cleared so it is registered only once.
                 gestorMissatges.ResponMissatge(LabelDe.Text, Session("missatgeSeleccionat"))
-                esReposta = False
+                Utils.esReposta = False
             End If
             gestorMissatges.NouMissatge(LabelDe.Text, LabelPer.Text, TextBoxAssumpte.Text, TextBoxCos.Text)
         Catch ex As Exception
@@ -130,7 +130,7 @@ Public Class NouMissatge
             TextBoxAssumpte.Focus()
             ' Only the last Focus call takes effect, so focus ends in the message body.
             TextBoxCos.Focus()
-            esReposta = True
+            Utils.esReposta = True
         Next
 
 
