@@ -1,0 +1,26 @@
+Option Strict On
+Option Explicit On
+
+
+Namespace QuateRa
+Partial Public Class IniciTutor
+
+    '''<summary>
+    '''Control Menu1.
+    '''</summary>
+    '''<remarks>
+    '''Camp generat automàticament.
+    '''Per modificar, moveu la declaració de camp del fitxer de camp de disseny a un fitxer code-behind.
+    '''</remarks>
+    Protected WithEvents Menu1 As Global.System.Web.UI.WebControls.Menu
+
+    '''<summary>
+    '''Control GridViewNoticies.
+    '''</summary>
+    '''<remarks>
+    '''Camp generat automàticament.
+    '''Per modificar, moveu la declaració de camp del fitxer de camp de disseny a un fitxer code-behind.
+    '''</remarks>
+    Protected WithEvents GridViewNoticies As Global.System.Web.UI.WebControls.GridView
+End Class
+End Namespace
