@@ -54,7 +54,7 @@ public sealed class PhotonUdpServer
         /// Starts at 1 to match the sender's first pre-incremented seq.
         /// </summary>
         public int ReliableInExpected = 1;                      // first sequence we dispatch
-        public readonly SortedDictionary<int, byte[]> Pending = new();   // gap-filled holding area
+        public readonly SortedDictionary<int, (byte[] Message, int Span)> Pending = new();   // gap-filled holding area
     }
 
     internal sealed class OutCommand
@@ -368,6 +368,8 @@ public sealed class PhotonUdpServer
                 }
                 if (!peer.Fragments.TryGetValue(key, out var f))
                 {
+                    // A fragment of a set already delivered or held (its ack was lost) is only acked.
+                    if (startSeq < Channel(peer, channel).ReliableInExpected || Channel(peer, channel).Pending.ContainsKey(startSeq)) break;
                     // Caps concurrent partial reassemblies per peer.
                     if (peer.Fragments.Count >= Guard.MaxFragmentSets)
                     {
@@ -421,7 +423,7 @@ public sealed class PhotonUdpServer
                 DropPeer(peer, "reliable window overflow");   // don't trust a peer with unbounded holes
                 return;
             }
-            state.Pending[seq] = message;
+            state.Pending[seq] = (message, span);
             return;
         }
         // For a single command, span is 1. For fragments starting at seq 10 with 3 parts, the next
@@ -434,8 +436,8 @@ public sealed class PhotonUdpServer
             var next = state.Pending.First();
             if (next.Key != state.ReliableInExpected) break;
             state.Pending.Remove(next.Key);
-            state.ReliableInExpected++;
-            Dispatch(peer, next.Value, reliable: true);
+            state.ReliableInExpected += next.Value.Span;
+            Dispatch(peer, next.Value.Message, reliable: true);
         }
     }
 

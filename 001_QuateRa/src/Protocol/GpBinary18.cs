@@ -287,8 +287,38 @@ public static class GpBinary18
                     VarUInt((uint)c.Data.Length);
                     Raw(c.Data);
                     break;
+                case TypedArray ta:
+                {
+                    // Arrays read in 1.8 carry 1.8 codes; the servers' own carry the 1.6 letters 'o' and 'b'.
+                    byte et = ta.ElemType switch { (byte)'o' => TBoolean, (byte)'b' => TByte, var t => t };
+                    U8((byte)(et | TArray));
+                    VarUInt((uint)ta.Items.Length);
+                    foreach (var e in ta.Items) ValueBody(e, et);
+                    break;
+                }
                 default:
                     throw new NotSupportedException($"GpBinary18: cannot serialize {v.GetType()}");
+            }
+        }
+
+        // One typed-array element: its body without the type byte, in full where Value would write a zero form.
+        private void ValueBody(object? v, byte t)
+        {
+            switch (t)
+            {
+                case TBoolean: U8(v is true ? (byte)1 : (byte)0); break;
+                case TByte: U8(Convert.ToByte(v)); break;
+                case TShort: I16(Convert.ToInt16(v)); break;
+                case TFloat: Ensure(4); BinaryPrimitives.WriteSingleBigEndian(_b.AsSpan(Length), Convert.ToSingle(v)); Length += 4; break;
+                case TDouble: Ensure(8); BinaryPrimitives.WriteDoubleBigEndian(_b.AsSpan(Length), Convert.ToDouble(v)); Length += 8; break;
+                case TCompressedLong when Convert.ToInt64(v) == 0: U8(0); break;
+                default:
+                    int start = Length;
+                    Value(v);
+                    if (_b[start] != t) throw new InvalidDataException($"GpBinary18: element type {_b[start]} does not match array type {t}");
+                    Buffer.BlockCopy(_b, start + 1, _b, start, Length - start - 1);
+                    Length--;
+                    break;
             }
         }
 

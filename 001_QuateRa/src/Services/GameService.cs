@@ -119,7 +119,7 @@ public static class GameService
             }
             else
             {
-                if (!room.IsOpen && joinMode != JoinModeRejoinOnly)
+                if (!created && (!room.IsOpen || joinMode == JoinModeRejoinOnly))
                 { c.SendError(op.Code, ErrGameClosed, "Game closed"); return; }
                 if (room.MaxPlayers > 0 && room.ActiveCount >= room.MaxPlayers)
                 { c.SendError(op.Code, ErrGameFull, "Game full"); return; }
@@ -219,7 +219,7 @@ public static class GameService
             if (room.Actors.Values.Any(a => !a.Inactive)) return;
             // room empty: honour a positive EmptyRoomTtl (ms) before deletion
             if (room.EmptyRoomTtl > 0 && (DateTime.UtcNow - room.EmptySince).TotalMilliseconds < room.EmptyRoomTtl) return;
-            if (room.Actors.Values.Any(a => a.Inactive) && room.PlayerTtl < 0) return;       // keep for "inactive" players
+            if (room.Actors.Values.Any(a => a.Inactive) && room.PlayerTtl != 0) return;       // keep for "inactive" players
         }
         Rooms.Remove(room.Name);
         Log.Info($"room '{room.Name}' removed (empty)");
@@ -389,8 +389,8 @@ public static class GameService
         }
         if (deliver)
         {
-            var bytes = GpBinary16.EventMessage(code, EventParams(me.Nr, data));
-            foreach (var conn in recipients) conn.Send(bytes, reliable);
+            var ev = EventParams(me.Nr, data);
+            foreach (var conn in recipients) conn.SendEvent(code, ev, reliable);
         }
 
         // per-actor event stats, reported by Sweep
@@ -459,8 +459,7 @@ public static class GameService
         if (broadcast || recipients.Count > 0)
         {
             var ev = new Dictionary<byte, object?> { [ParameterCode.TargetActorNr] = actorNr, [ParameterCode.Properties] = changed, [ParameterCode.ActorNr] = me.Nr };
-            var bytes = GpBinary16.EventMessage((byte)EventCode.PropertiesChanged, ev);
-            foreach (var conn in recipients) if (broadcast || !ReferenceEquals(conn, c)) conn.Send(bytes, reliable: true);
+            foreach (var conn in recipients) if (broadcast || !ReferenceEquals(conn, c)) conn.SendEvent((byte)EventCode.PropertiesChanged, ev, reliable: true);
         }
     }
 

@@ -62,3 +62,58 @@ public static class PlayerProp
     public const byte IsInactive = 254;
     public const byte UserId = 253;
 }
+
+// Operation codes handled by the game server.
+public enum OperationCode : byte
+{
+    /// <summary>
+    /// Codes are the client's wire values, so they must not be renumbered.
+    /// </summary>
+    JoinGame = 226,
+    CreateGame = 227,
+    LeaveGame = 254,
+    RaiseEvent = 253,
+    SetProperties = 252,
+    GetProperties = 251,
+    ChangeGroups = 248,
+}
+
+// Operation and event parameter keys.
+public static class ParameterCode
+{
+    /// <summary>
+    /// Keys are single bytes counting down from 255, as in GameProp, but form their own set.
+    /// </summary>
+    public const byte RoomName = 255;
+    public const byte ActorNr = 254;
+    public const byte TargetActorNr = 253;
+    public const byte ActorList = 252;
+    public const byte Properties = 251;
+    public const byte Broadcast = 250;
+    public const byte PlayerProperties = 249;
+    public const byte GameProperties = 248;
+    public const byte Cache = 247;
+    public const byte ReceiverGroup = 246;
+    public const byte Data = 245;
+    public const byte Code = 244;
+    public const byte Interestgroup = 240;
+    public const byte Remove = 239;
+    public const byte Add = 238;
+    public const byte EmptyRoomTtl = 236;
+    public const byte PlayerTtl = 235;
+    public const byte IsInactive = 233;
+    public const byte ExpectedValues = 231;
+    public const byte JoinMode = 215;
+    /// <summary>
+    /// As an operation or event parameter; the room property of the same meaning is GameProp.MasterClientId.
+    /// </summary>
+    public const byte MasterClientId = 203;
+}
+
+// Events the game server raises itself.
+public enum EventCode : byte
+{
+    Join = 255,
+    Leave = 254,
+    PropertiesChanged = 253,
+}

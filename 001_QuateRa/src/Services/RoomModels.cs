@@ -56,6 +56,7 @@ public sealed class Room {
     /// </summary>
     public readonly object Sync = new();
     public readonly DateTime CreatedAt = DateTime.UtcNow;
+    public const byte PropPlayerTtl = GameProp.PlayerTtl, PropEmptyRoomTtl = GameProp.EmptyRoomTtl, PropPlayerName = PlayerProp.NickName;
 
     public Room(string name) => Name = name;
 

@@ -1,0 +1,99 @@
+using System.Collections;
+using QuateRa.Protocol;
+using Xunit;
+using static QuateRa.Server.Tests.JobTests;
+
+namespace QuateRa.Server.Tests;
+
+/// <summary>Faults in the rules the jobs rest on: transport ordering and reassembly, the 1.8 format, room rules.</summary>
+[Collection("servers")]
+public sealed class FaultTests(Servers s)
+{
+    static Msg Echo(Client c) => c.Next(m => m.Type == 7 && m.Code == 1);
+
+    [Fact]
+    public void Fragments_are_reassembled_and_one_resent_after_its_set_is_only_acked()
+    {
+        using var c = Client.Open(Servers.Host, s.NsPort);
+        var data = Enumerable.Range(0, 3000).Select(i => (byte)i).ToArray();
+        var big = Client.Fragments(c.Seq + 1, c.Message(6, 1, new() { [1] = data }), 3);
+        c.Seq += 3;
+        c.Packet(big[2], big[0]);
+        c.Packet(big[1]);
+        Assert.Equal(data, Echo(c)[1]);   // the reply comes back in fragments too
+        // Each set's ack lost: the client resends a fragment of it after the server delivered the set.
+        var sets = new List<byte[][]>();
+        for (int i = 0; i < 17; i++)
+        {
+            sets.Add(Client.Fragments(c.Seq + 1, c.Message(6, 1, new() { [1] = i }), 2));
+            c.Seq += 2;
+            c.Packet(sets[i]);
+            Assert.Equal(i, Echo(c)[1]);
+        }
+        foreach (var f in sets) c.Packet(f[0]);
+        c.Send(c.Message(6, 1, new() { [1] = "still connected" }));
+        Assert.Equal("still connected", Echo(c)[1]);
+    }
+
+    [Fact]
+    public void A_fragmented_message_arriving_early_keeps_the_reliable_order()
+    {
+        using var c = Client.Open(Servers.Host, s.NsPort);
+        byte[] Text(string t) => c.Message(6, 1, new() { [1] = t });
+        int first = c.Seq + 1;
+        c.Packet(Client.Fragments(first + 1, Text("B"), 2));   // seqs 3-4 and 5 before 2
+        c.Packet(Client.Cmd(6, first + 3, Text("C")));
+        c.Packet(Client.Cmd(6, first, Text("A")));
+        c.Seq += 4;
+        Assert.Equal(new object[] { "A", "B", "C" }, new[] { Echo(c)[1]!, Echo(c)[1]!, Echo(c)[1]! });
+    }
+
+    [Fact]
+    public void A_1_8_client_gets_room_events_in_1_8()
+    {
+        var room = Servers.Room();
+        var (a, _) = s.Enter("p18-a", room);
+        var (b, _) = s.Enter("p18-b", room, Op.Join, minor: 8);
+        using var _a = a; using var _b = b;
+        Raise(a, 7, new() { [Pk.Data] = new Hashtable { ["hp"] = 3 } });
+        Assert.Equal(3, ((Hashtable)b.Event(7, 1)[Pk.Data]!)["hp"]);
+        Assert.Equal(0, a.Request(Op.SetProps, new() { [Pk.Props] = new Hashtable { ["k"] = "v" } }).Rc);
+        Assert.Equal("v", ((Hashtable)b.Event(253)[Pk.Props]!)["k"]);
+    }
+
+    [Fact]
+    public void Typed_arrays_go_out_in_1_8()
+    {
+        using var m = s.Master("typed-b", 8);
+        Assert.Equal(new object[] { false }, ((TypedArray)m.Request(Op.Friends, new() { [1] = new[] { "typed-a" } })[1]!).Items);
+        Assert.Equal(new byte[] { 0 }, m.Request(Op.LobbyStats)[212]);
+        var (a, _) = s.Enter("typed-a", Servers.Room(), minor: 8);
+        using var _a = a;
+        Raise(a, 8, new() { [Pk.Receivers] = (byte)1, [Pk.Data] = new TypedArray(5, [1.5f, -2f]) });   // 5: float in 1.8
+        Assert.Equal(new object[] { 1.5f, -2f }, ((TypedArray)a.Event(8)[Pk.Data]!).Items);
+    }
+
+    [Fact]
+    public void A_closed_room_takes_its_creator_but_not_a_rejoin_only_stranger()
+    {
+        var room = Servers.Room();
+        var (a, r) = s.Enter("closed-a", room, p: new() { [Pk.GameProps] = new Hashtable { [(byte)253] = false } });
+        using var _a = a;
+        Assert.Equal(0, r.Rc);
+        using var m = s.Master("closed-b");
+        using var b = s.Game(s.GameAddress, m.Secret);
+        Assert.Equal(32764, b.Request(Op.Join, new() { [Pk.RoomName] = room, [Pk.JoinMode] = (byte)3 }).Rc);
+    }
+
+    [Fact]
+    public void A_room_with_PlayerTtl_outlives_its_last_player_going_inactive()
+    {
+        var room = Servers.Room();
+        var (a, _) = s.Enter("kept-a", room, p: new() { [Pk.PlayerTtl] = 60_000 });
+        Assert.Equal(0, a.Request(Op.Leave, new() { [Pk.IsInactive] = true }).Rc);
+        a.Dispose();
+        var (a2, r) = s.Enter("kept-a", room, Op.Join, new() { [Pk.JoinMode] = (byte)3 });
+        using var _a2 = a2;
+        Assert.Equal(1, r[Pk.ActorNr]);
+    }
+}
