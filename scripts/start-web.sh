@@ -10,7 +10,9 @@ WEB_PORT=${QUATERA_WEB_PORT:-8080}
 FCGI_PORT=${QUATERA_FCGI_PORT:-9000}
 export DISPLAY=${QUATERA_DISPLAY:-:99}
 export MONO_IOMAP=all
-mkdir -p "$VAR"
+# Files of this instance (a second one can run on other ports and another display).
+RUN=$VAR/web-$WEB_PORT
+mkdir -p "$RUN/tmp"
 
 listening() { (exec 3<>/dev/tcp/127.0.0.1/"$1") 2>/dev/null; }
 wait_port() { for _ in $(seq 1 120); do listening "$1" && return 0; sleep 0.5; done; echo "port $1 did not open" >&2; exit 1; }
@@ -19,18 +21,18 @@ bash scripts/db.sh
 dotnet build 001_QuateRa/src/App.vbproj -nologo -v q >/dev/null
 
 if ! xdpyinfo >/dev/null 2>&1 && ! [ -e "/tmp/.X11-unix/X${DISPLAY#:}" ]; then
-  Xvfb "$DISPLAY" -screen 0 1024x768x24 >"$VAR/xvfb.log" 2>&1 &
+  Xvfb "$DISPLAY" -screen 0 1024x768x24 >"$RUN/xvfb.log" 2>&1 &
   sleep 1
 fi
 if ! listening "$FCGI_PORT"; then
-  nohup fastcgi-mono-server4 /applications=/:"$ROOT/001_QuateRa/src/" /socket=tcp:127.0.0.1:"$FCGI_PORT" \
-    >"$VAR/fastcgi.log" 2>&1 &
+  TMPDIR=$RUN/tmp nohup fastcgi-mono-server4 /applications=/:"$ROOT/001_QuateRa/src/" \
+    /socket=tcp:127.0.0.1:"$FCGI_PORT" >"$RUN/fastcgi.log" 2>&1 &
   wait_port "$FCGI_PORT"
 fi
 if ! listening "$WEB_PORT"; then
-  sed -e "s#VAR#$VAR#g" -e "s#ROOT#$ROOT/001_QuateRa/src#g" -e "s#FCGI#$FCGI_PORT#g" -e "s#PORT#$WEB_PORT#g" \
-    config/nginx.conf >"$VAR/nginx.conf"
-  nginx -c "$VAR/nginx.conf"
+  sed -e "s#VAR#$RUN#g" -e "s#ROOT#$ROOT/001_QuateRa/src#g" -e "s#FCGI#$FCGI_PORT#g" -e "s#PORT#$WEB_PORT#g" \
+    config/nginx.conf >"$RUN/nginx.conf"
+  nginx -c "$RUN/nginx.conf"
   wait_port "$WEB_PORT"
 fi
 echo "QuateRa web app: http://127.0.0.1:$WEB_PORT/  (login admin / admin; MsgBox dialogs on DISPLAY=$DISPLAY)"
