@@ -6,6 +6,8 @@ Public Class GestorsTests
 
     Public Sub New()
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ca-ES")
+        ' The managers' MsgBox opens on the test display, where Dialegs answers it.
+        If Environment.GetEnvironmentVariable("DISPLAY") Is Nothing Then Environment.SetEnvironmentVariable("DISPLAY", If(Environment.GetEnvironmentVariable("QUATERA_DISPLAY"), ":99"))
     End Sub
 
     <Fact>
@@ -28,6 +30,7 @@ Public Class GestorsTests
 
     <Fact>
     Public Sub Un_usuari_nou_entra_amb_el_nom_i_la_contrasenya_derivats()
+        Sql("DELETE FROM Usuari WHERE Id = 'G0000002N'")
         Assert.Equal(0, usuaris.NouUsuari("G0000002N", "Marta", "Puigdemunt Soler", "C/ Nova 1", "600000000", "m@q.cat", Today, "Alumne"))
         UsuariActiu.idUsuari = Nothing
         usuaris.CarregaUsuariActiu("MPuigdemu", "Campus" & Today.Year)
@@ -145,6 +148,7 @@ Public Class GestorsTests
         Assert.Empty(cursos.RetornaLlistaTestCurs("CURSORDRE"))
 
         ' Contents take (name, description, type, path); the procedure (name, description, path, type).
+        Sql("DELETE FROM Contingut WHERE Nom = 'Apunts'")
         Assert.Equal(0, cursos.NouContingut("Apunts", "Tema 1", "pdf", "~/ContingutCursos/Apunts.pdf"))
         Dim contingut = cursos.RetornaLlistaContinguts().Single(Function(c) c.Nom = "Apunts")
         Assert.Equal("pdf", contingut.Tipus)

@@ -8,6 +8,8 @@ Public Class Navegador
     Public Shared ReadOnly Base As String = If(Environment.GetEnvironmentVariable("QUATERA_WEB_URL"), "http://127.0.0.1:8080")
     Private ReadOnly galetes As New CookieContainer()
     Public Html As String = ""
+    ' The page's HTML decoded, for looking for texts (the server encodes accents as entities).
+    Public Text As String = ""
     Public Url As Uri
 
     ' Key sent to every dialog that opens during a request, and how many were answered.
@@ -47,7 +49,7 @@ Public Class Navegador
     Public Function Selecciona(grid As String, text As String) As String
         For Each fila As Match In Regex.Matches(Html, "<tr[^>]*>(.*?)</tr>", RegexOptions.Singleline)
             Dim sel = Regex.Match(fila.Value, "__doPostBack\(&#39;" & grid & "&#39;,&#39;(Select\$\d+)&#39;\)")
-            If sel.Success AndAlso fila.Value.Contains(text) Then Return Esdeveniment(grid, sel.Groups(1).Value)
+            If sel.Success AndAlso WebUtility.HtmlDecode(fila.Value).Contains(text) Then Return Esdeveniment(grid, sel.Groups(1).Value)
         Next
         Throw New Exception("no row of " & grid & " holds " & text)
     End Function
@@ -86,7 +88,7 @@ Public Class Navegador
                 If cos IsNot Nothing Then
                     req.Method = "POST"
                     req.ContentType = "application/x-www-form-urlencoded"
-                    Dim bytes = Text.Encoding.UTF8.GetBytes(cos)
+                    Dim bytes = System.Text.Encoding.UTF8.GetBytes(cos)
                     req.GetRequestStream().Write(bytes, 0, bytes.Length)
                 End If
                 Try
@@ -99,6 +101,7 @@ Public Class Navegador
             Html = lector.ReadToEnd()
         End Using
         Url = resposta.ResponseUri
+        Text = WebUtility.HtmlDecode(Html)
         Assert.True(resposta.StatusCode = HttpStatusCode.OK, desti.ToString() & ": " & CInt(resposta.StatusCode) & " " & Html)
         Return Html
     End Function
@@ -108,12 +111,10 @@ Public Class Navegador
     ''' user at the server would; Dialegs counts them.
     ''' </summary>
     Public Shared Function AmbDialegs(Of T)(accio As Func(Of T)) As T
-        ' The managers' own MsgBox, when a test calls them in this process, opens on that display too.
-        If Environment.GetEnvironmentVariable("DISPLAY") Is Nothing Then Environment.SetEnvironmentVariable("DISPLAY", Pantalla)
         Dim tasca = Threading.Tasks.Task.Run(accio)
         Dim finestres = ""
         Do Until tasca.Wait(200)
-            Dim ara = Xdotool("search --onlyvisible --name """"")
+            Dim ara = Xdotool("search --onlyvisible --name .")
             If ara <> "" AndAlso ara = finestres Then
                 Xdotool("key " & Tecla)
                 Dialegs += 1
@@ -162,13 +163,17 @@ Public Module BaseDades
         End Using
     End Function
 
-    ''' <summary>A user with a login, straight into the tables.</summary>
+    ''' <summary>A user with a login, straight into the tables (replacing one left by an earlier run).</summary>
     Public Sub NouUsuari(id As String, nom As String, perfil As String, usuari As String, contrasenya As String, Optional estat As Integer = 1)
+        Sql("DELETE FROM Curs WHERE TutorPrincipal = @p0", id)
+        Sql("DELETE FROM Usuari WHERE Id = @p0", id)
+        Sql("DELETE FROM Missatge WHERE Remitent = @p0 OR Destinatari = @p0", id)
         Sql("INSERT INTO Usuari (Id, Nom, Cognoms, Direccio, Email, DataAlta, Estat, Perfil) VALUES (@p0, @p1, @p2, '-', 'a@b.c', CURDATE(), @p3, @p4)", id, nom, "Cognom" & nom, estat, perfil)
         Sql("INSERT INTO Autenticacio VALUES (@p0, @p1, @p2, @p3)", id, usuari, contrasenya, estat)
     End Sub
 
     Public Sub NouCurs(id As String, tutor As String)
+        Sql("DELETE FROM Curs WHERE Id = @p0", id)
         Sql("INSERT INTO Curs VALUES (@p0, @p1, 'Curs de prova', '2025-01-01', '2025-12-31', @p2)", id, "Curs " & id, tutor)
     End Sub
 
