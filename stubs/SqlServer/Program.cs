@@ -120,7 +120,7 @@ class Session(TcpClient client, string maria)
     }
     void Done(int token, int status, long count) { B(token); W16(status); W16(0); W64(count); }
     void Error(int number, string message) =>
-        Token(0xAA, () => { W32(number); B(1); B(16); UsStr(message); BStr("QuateRa"); BStr(""); W32(1); });
+        Token(0xAA, () => { W32(number); B(1); B(16); UsStr(message); BStr("stand-in"); BStr(""); W32(1); });
 
     // --- login ---
     void PreLogin()
