@@ -9,7 +9,6 @@ VAR=$ROOT/var
 WEB_PORT=${QUATERA_WEB_PORT:-8080}
 FCGI_PORT=${QUATERA_FCGI_PORT:-9000}
 export DISPLAY=${QUATERA_DISPLAY:-:99}
-export MONO_IOMAP=all
 # Files of this instance (a second one can run on other ports and another display).
 RUN=$VAR/web-$WEB_PORT
 mkdir -p "$RUN/tmp"
