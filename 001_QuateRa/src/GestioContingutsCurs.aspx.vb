@@ -102,10 +102,10 @@ Public Class GestioContingutsCurs
             If RadioButtonContingut.Checked Then
                 ' CInt throws when no entry has been selected and LabelId is empty; the Catch
                 ' below turns that into the error box.
-                resultat = gestor.ModificaContingut(CInt(LabelId.Text), TextBoxNom.Text, TextBoxDescripcio.Text, TextBoxTipus.Text, "~/App_GlobalResources/ContingutCursos/" & TextBoxNom.Text.Trim(" ") & "." & TextBoxTipus.Text)
+                resultat = gestor.ModificaContingut(CInt(LabelId.Text), TextBoxNom.Text, TextBoxDescripcio.Text, TextBoxTipus.Text, "~/ContingutCursos/" & TextBoxNom.Text.Trim(" ") & "." & TextBoxTipus.Text)
                 CarregaContinguts(RadioButtonContingut)
             Else
-                resultat = gestor.ModificaRecurs(CInt(LabelId.Text), TextBoxNom.Text, TextBoxDescripcio.Text, TextBoxTipus.Text, "~/App_GlobalResources/RecursosCursos/" & TextBoxNom.Text.Trim(" ") & "." & TextBoxTipus.Text)
+                resultat = gestor.ModificaRecurs(CInt(LabelId.Text), TextBoxNom.Text, TextBoxDescripcio.Text, TextBoxTipus.Text, "~/RecursosCursos/" & TextBoxNom.Text.Trim(" ") & "." & TextBoxTipus.Text)
                 CarregaContinguts(RadioButtonRecurs)
             End If
             If resultat = 0 Then

@@ -54,6 +54,13 @@ Public Class Navegador
         Throw New Exception("no row of " & grid & " holds " & text)
     End Function
 
+    ''' <summary>Clicks the menu item showing the given text (Mono posts the item's index path).</summary>
+    Public Function Menu(control As String, text As String) As String
+        Dim item = Regex.Match(WebUtility.HtmlDecode(Html), "__doPostBack\('" & control & "','([^']*)'\)"">" & Regex.Escape(text) & "</a>")
+        If Not item.Success Then Throw New Exception("no item " & text & " in " & control)
+        Return Esdeveniment(control, item.Groups(1).Value)
+    End Function
+
     Private Function CampsDelFormulari() As Dictionary(Of String, String)
         Dim camps As New Dictionary(Of String, String)
         For Each m As Match In Regex.Matches(Html, "<input\b[^>]*>")
