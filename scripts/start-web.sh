@@ -19,7 +19,7 @@ wait_port() { for _ in $(seq 1 120); do listening "$1" && return 0; sleep 0.5; d
 bash scripts/db.sh
 dotnet build 001_QuateRa/src/App.vbproj -nologo -v q >/dev/null
 
-if ! xdpyinfo >/dev/null 2>&1 && ! [ -e "/tmp/.X11-unix/X${DISPLAY#:}" ]; then
+if ! xdotool getdisplaygeometry >/dev/null 2>&1; then
   Xvfb "$DISPLAY" -screen 0 1024x768x24 >"$RUN/xvfb.log" 2>&1 &
   sleep 1
 fi
