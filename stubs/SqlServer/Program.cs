@@ -190,10 +190,9 @@ class Session(TcpClient client, string maria)
     void Rpc(byte[] p)
     {
         int i = BitConverter.ToInt32(p, 0); // ALL_HEADERS
-        string proc;
-        if (U16(p, i) == 0xFFFF) { proc = U16(p, i + 2) == 10 ? "sp_executesql" : $"#{U16(p, i + 2)}"; i += 4; }
-        else { proc = Encoding.Unicode.GetString(p, i + 2, U16(p, i) * 2); i += 2 + U16(p, i) * 2; }
-        i += 2; // option flags
+        // SqlClient runs every parameterised command as sp_executesql (procedure id 10).
+        if (U16(p, i) != 0xFFFF || U16(p, i + 2) != 10) throw new NotSupportedException("RPC other than sp_executesql");
+        i += 6; // procedure id, option flags
         var ps = new List<(string Name, int Status, object Value, int From, int To)>();
         while (i < p.Length && p[i] != 0xFF && p[i] != 0x80) // one RPC per request
         {
@@ -203,19 +202,8 @@ class Session(TcpClient client, string maria)
             object value = Value(p, ref i);
             ps.Add((name, status, value, from, i));
         }
-        string sql, ret = null;
-        List<(string, object)> binds;
-        if (proc == "sp_executesql")
-        {
-            sql = Translate((string)ps[0].Value, out ret);
-            binds = ps.Skip(2).Select(x => (x.Name, x.Value)).ToList();
-        }
-        else
-        {
-            binds = ps.Select(x => (x.Name, x.Value)).ToList();
-            sql = $"CALL {Regex.Match(proc, @"(\w+)\]?$").Groups[1].Value}({string.Join(", ", binds.Select(x => x.Item1))})";
-        }
-        long n = Execute(sql, binds, 0xFF, out bool failed);
+        string sql = Translate((string)ps[0].Value, out string ret);
+        long n = Execute(sql, ps.Skip(2).Select(x => (x.Name, x.Value)).ToList(), 0xFF, out bool failed);
         B(0x79); W32(0); // RETURNSTATUS
         for (int k = 0; k < ps.Count && !failed; k++)
         {
