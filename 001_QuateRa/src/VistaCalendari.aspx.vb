@@ -44,7 +44,9 @@ Public Class VistaCalendari
     ''' <remarks></remarks>
     Public Sub CarregarGrid(ByVal data As Date)
         ' The month comes from the date passed in, so any day of a month gives that month's list.
-        GridViewCalendari.DataSource = gestor.RetornaLlistaEventsMes(UsuariActiu.idUsuari, data)
+        ' The query result can be read only once, and Mono's grid reads an empty one twice to
+        ' find its columns, so it gets a list.
+        GridViewCalendari.DataSource = CType(gestor.RetornaLlistaEventsMes(UsuariActiu.idUsuari, data), IEnumerable(Of Object))?.ToList()
         GridViewCalendari.DataBind()
         ' Rows exist only after DataBind, and every rebind brings back the raw user id in column
         ' 3, so this loop must follow each DataBind. The index follows the column order in the

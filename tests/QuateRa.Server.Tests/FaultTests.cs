@@ -1,5 +1,6 @@
 using System.Collections;
 using QuateRa.Protocol;
+using QuateRa.Services;
 using Xunit;
 using static QuateRa.Server.Tests.JobTests;
 
@@ -71,6 +72,60 @@ public sealed class FaultTests(Servers s)
         using var _a = a;
         Raise(a, 8, new() { [Pk.Receivers] = (byte)1, [Pk.Data] = new TypedArray(5, [1.5f, -2f]) });   // 5: float in 1.8
         Assert.Equal(new object[] { 1.5f, -2f }, ((TypedArray)a.Event(8)[Pk.Data]!).Items);
+    }
+
+    [Fact]
+    public void A_typed_dictionary_goes_from_1_8_to_1_8_in_an_event_and_a_room_property()
+    {
+        var room = Servers.Room();
+        var (a, _) = s.Enter("td-a", room, minor: 8);
+        var (b, _) = s.Enter("td-b", room, Op.Join, minor: 8);
+        using var _a = a; using var _b = b;
+        var d = new TypedDictionary { KeyType = 3, ValueType = 9 };   // Dictionary<byte, int>
+        d.Entries.AddRange([new((byte)1, 0), new((byte)2, -500)]);
+        Raise(a, 9, new() { [Pk.Data] = d });
+        Assert.Equal(d.Entries, ((TypedDictionary)b.Event(9, 1)[Pk.Data]!).Entries);
+        Assert.Equal(0, a.Request(Op.SetProps, new() { [Pk.Props] = new Hashtable { ["td"] = d } }).Rc);
+        var (c, r) = s.Enter("td-c", room, Op.Join, minor: 8);
+        using var _c = c;
+        Assert.Equal(0, r.Rc);
+        Assert.Equal(d.Entries, ((TypedDictionary)((Hashtable)c.Request(Op.GetProps)[Pk.GameProps]!)["td"]!).Entries);
+    }
+
+    /// <summary>Holds the server's "connect from" line, as a stalled console does, while its maintenance runs.</summary>
+    sealed class SlowConsole(TextWriter inner) : TextWriter
+    {
+        public override System.Text.Encoding Encoding => inner.Encoding;
+        public override void WriteLine(string? line)
+        {
+            if (line?.Contains("connect from") == true) Thread.Sleep(200);
+            inner.WriteLine(line);
+        }
+    }
+
+    [Fact]
+    public void A_new_peer_on_a_server_up_for_more_than_the_timeout_is_kept_while_its_connect_is_logged()
+    {
+        Thread.Sleep(Math.Max(0, 12_500 - (int)s.Age.ElapsedMilliseconds));
+        var console = Console.Out;
+        Console.SetOut(new SlowConsole(console));
+        try
+        {
+            using var c = Client.Open(Servers.Host, s.NsPort);
+            c.Send(c.Message(6, 1, new() { [1] = "kept" }));
+            Assert.Equal("kept", Echo(c)[1]);
+        }
+        finally { Console.SetOut(console); }
+    }
+
+    [Fact]
+    public void An_unsigned_user_id_is_taken_only_when_the_setting_allows_it()
+    {
+        using var c = Client.Open(Servers.Host, s.MasterPort);
+        Assert.Equal(32755, c.Request(Op.Auth, new() { [Pk.UserId] = "bob" }).Rc);
+        LoadBalancingApp.AllowUnsignedUserId = true;
+        try { Assert.Equal("bob", c.Request(Op.Auth, new() { [Pk.UserId] = "bob" })[Pk.UserId]); }
+        finally { LoadBalancingApp.AllowUnsignedUserId = false; }
     }
 
     [Fact]

@@ -1,3 +1,4 @@
+using System.Diagnostics;
 using System.Net;
 using System.Net.Sockets;
 using System.Security.Cryptography;
@@ -16,6 +17,7 @@ namespace QuateRa.Server.Tests;
 public sealed class Servers : IDisposable
 {
     public const string Host = "127.0.0.1";   // the public host setting, loopback
+    public readonly Stopwatch Age = Stopwatch.StartNew();   // started before the servers' clocks
     public readonly int NsPort, MasterPort, GamePort;
     readonly CancellationTokenSource _cts = new();
     static int _rooms;

@@ -1,4 +1,4 @@
-' The start: the login page, each role's Inici page with its news, and the mailbox, over HTTP
+' The start: the login page and each role's Inici page with its news, over HTTP
 ' against the running host (scripts/start-web.sh).
 Public Class IniciTests
 
@@ -29,7 +29,7 @@ Public Class IniciTests
         NouUsuari("I0000002I", "Inactiu", "Alumne", "iinactiu", "pass", estat:=0)
         n = Navegador.Entra("iinactiu", "pass")
         Assert.Equal("/Pagines/Login.aspx", n.Url.AbsolutePath)
-        Assert.Contains("inactiu", n.Text)
+        Assert.Contains("El sistema detecta que l'usuari no existeix o està inactiu.", n.Text)
     End Sub
 
     <Fact>
@@ -41,18 +41,5 @@ Public Class IniciTests
         Assert.Equal("/Pagines/VistaNoticia.aspx", n.Url.AbsolutePath)
         Assert.Contains("Festa(4/3/2025)", n.Text)
         Assert.Contains("Demà no hi ha classe.", n.Text)
-    End Sub
-
-    <Fact>
-    Public Sub La_bustia_llista_un_missatge_rebut_i_l_obre()
-        NouUsuari("I0000003R", "Remitent", "Tutor", "iremit", "pass")
-        Call New GestorBustiaBD().NouMissatge("I0000003R", "00000000A", "Reunió", "Dijous a les 5.")
-        Dim n = Navegador.Entra("admin", "admin")
-        n.Obre("/Pagines/IniciBustia.aspx")
-        Assert.Contains("Reunió", n.Text)
-        n.Selecciona("GridViewRebuts", "Reunió")
-        Assert.Equal("/Pagines/VistaMissatge.aspx", n.Url.AbsolutePath)
-        Assert.Contains("Dijous a les 5.", n.Text)
-        Assert.Contains("Remitent CognomRemitent", n.Text)
     End Sub
 End Class

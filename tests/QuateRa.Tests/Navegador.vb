@@ -185,7 +185,7 @@ Public Module BaseDades
     End Sub
 
     Public Class TestDeProva
-        Public IdTest, Pregunta, Correcta, Incorrecta As Integer
+        Public IdTest, Pregunta, Correcta As Integer
     End Class
 
     ''' <summary>A test with one question worth 2 (or -0.5) and a correct and a wrong answer.</summary>
@@ -200,7 +200,7 @@ Public Module BaseDades
             Sql("INSERT INTO Resposta (Text, Correcte) VALUES (@p0, @p1)", If(correcte = 1, "Resposta bona", "Resposta dolenta"), correcte)
             Dim resposta As Integer = Sql("SELECT MAX(Id) FROM Resposta")
             Sql("INSERT INTO LlistaResposta (Pregunta, Resposta) VALUES (@p0, @p1)", t.Pregunta, resposta)
-            If correcte = 1 Then t.Correcta = resposta Else t.Incorrecta = resposta
+            If correcte = 1 Then t.Correcta = resposta
         Next
         Return t
     End Function

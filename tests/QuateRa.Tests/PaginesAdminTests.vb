@@ -49,6 +49,8 @@ Public Class PaginesAdminTests
         NouUsuari("D0000002T", "TutorBaixa", "Tutor", "dtutor2", "pass")
         NouCurs("DBAIXA1", "D0000002T")
         Dim n = Pagina("baixacursos")
+        n.Envia("DropDownListCerca", "Nom", "TextBoxCerca", "rs DBAIXA", "ButtonCercaCamp", "Cerca")
+        Assert.Contains("<td>Curs DBAIXA1</td>", n.Text)
         n.Envia("DropDownListCerca", "Id", "TextBoxCerca", "DBAIXA1", "ButtonCercaCamp", "Cerca")
         n.Selecciona("GridViewResultatCerca", "DBAIXA1")
         Assert.Contains("value=""Curs DBAIXA1""", n.Html)

@@ -70,11 +70,16 @@ Public Class PaginesTutorAlumneTests
 
     <Fact>
     Public Sub El_calendari_mostra_els_esdeveniments_del_mes_al_tutor_i_a_l_alumne()
+        ' The event falls next month, on a day that this month's calendar does not show.
+        Sql("UPDATE EventCalendari SET Data = DATE_ADD(LAST_DAY(CURDATE()), INTERVAL 20 DAY) WHERE Curs = @p0", Curs)
         For Each cas In {({"ttutor7", "Tutor7 CognomTutor7", "IniciTutor"}), ({"talumne7", "Alumna7 CognomAlumna7", "IniciAlumne"})}
             Dim n = Navegador.Entra(cas(0), "pass")
             Assert.Contains("VistaCalendari.aspx", n.Html)
             n.Obre("/Pagines/VistaCalendari.aspx")
-            ' Once in the grid, with the user's name, and once on today's day of the calendar.
+            Assert.Contains("Calendar1", n.Html)
+            Assert.DoesNotContain("Examen T7", n.Text)
+            n.Esdeveniment("Calendar1", Regex.Match(n.Text, "'Calendar1','(V\d+)'\)[^>]*>>").Groups(1).Value)
+            ' Once in the grid, with the user's name, and once on its day of the calendar.
             Assert.Equal(2, Regex.Matches(n.Text, "Examen T7").Count)
             Assert.Contains(cas(1), n.Text)
             n.Menu("Menu1", "Inici")

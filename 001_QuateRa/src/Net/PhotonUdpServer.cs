@@ -232,7 +232,8 @@ public sealed class PhotonUdpServer
             // The challenge from the Connect packet is fixed for the session. Later packets
             // carrying another value are dropped before LastRecv is refreshed, so they cannot keep
             // the peer alive.
-            peer = new Peer(from, id) { Challenge = challenge };
+            // LastRecv starts at the connect, so the timeout check can't drop it before the lock below.
+            peer = new Peer(from, id) { Challenge = challenge, LastRecv = _clock.ElapsedMilliseconds };
             _peers[from] = peer;
             Console.WriteLine($"[{Name}] connect from {from} -> peer {id}");
         }

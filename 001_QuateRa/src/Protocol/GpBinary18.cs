@@ -296,12 +296,24 @@ public static class GpBinary18
                     foreach (var e in ta.Items) ValueBody(e, et);
                     break;
                 }
+                case TypedDictionary td:
+                    // As ReadDictionary reads it: a code of 0 gives each key or value its own type byte.
+                    U8(TDictionary);
+                    U8(td.KeyType);
+                    U8(td.ValueType);
+                    VarUInt((uint)td.Entries.Count);
+                    foreach (var (k, e) in td.Entries)
+                    {
+                        if (td.KeyType == TUnknown) Value(k); else ValueBody(k, td.KeyType);
+                        if (td.ValueType == TUnknown) Value(e); else ValueBody(e, td.ValueType);
+                    }
+                    break;
                 default:
                     throw new NotSupportedException($"GpBinary18: cannot serialize {v.GetType()}");
             }
         }
 
-        // One typed-array element: its body without the type byte, in full where Value would write a zero form.
+        // One typed-array element, or a typed dictionary's key or value: its body without the type byte, in full where Value would write a zero form.
         private void ValueBody(object? v, byte t)
         {
             switch (t)
@@ -312,6 +324,7 @@ public static class GpBinary18
                 case TFloat: Ensure(4); BinaryPrimitives.WriteSingleBigEndian(_b.AsSpan(Length), Convert.ToSingle(v)); Length += 4; break;
                 case TDouble: Ensure(8); BinaryPrimitives.WriteDoubleBigEndian(_b.AsSpan(Length), Convert.ToDouble(v)); Length += 8; break;
                 case TCompressedLong when Convert.ToInt64(v) == 0: U8(0); break;
+                case TCompressedInt when Convert.ToInt32(v) == 0: U8(0); break;
                 default:
                     int start = Length;
                     Value(v);
