@@ -25,7 +25,7 @@ Public Class Avaluacio
     Public Sub CarregaDadesAlumne()
         Try
             LabelIdAlumne.Text = UsuariActiu.idUsuari
-            LabelNomAlumne.Text = gestorUsuaris.ObteNomiCognomsUsuari(UsuariActiu.idUsuari)
+            LabelNomAlumne.Text = Server.HtmlEncode(gestorUsuaris.ObteNomiCognomsUsuari(UsuariActiu.idUsuari))
         Catch ex As Exception
         End Try
     End Sub
@@ -38,12 +38,12 @@ Public Class Avaluacio
                 Dim cellPreguntes As New TableCell
                 ' Column 1 holds the test id; the test name goes in a new cell appended at the end
                 ' of the row.
-                cellPreguntes.Text = gestorCursos.RetornaNomTest(CInt(row.Cells(1).Text))
+                cellPreguntes.Text = Server.HtmlEncode(gestorCursos.RetornaNomTest(CInt(row.Cells(1).Text)))
                 row.Cells.Add(cellPreguntes)
                 ' Column 3 holds the reviewer's user id after DataBind and is overwritten with
                 ' that user's full name, so this must run after binding, and the index must match
                 ' the grid's column layout.
-                row.Cells(3).Text = gestorUsuaris.ObteNomiCognomsUsuari(row.Cells(3).Text)
+                row.Cells(3).Text = Server.HtmlEncode(gestorUsuaris.ObteNomiCognomsUsuari(row.Cells(3).Text))
             Next
         Catch ex As Exception
             MsgBox(Resources.Missatges.Error_PaginaVistaAlumne_CarregaTestRealitzats & ex.Message, MsgBoxStyle.Exclamation)

@@ -123,6 +123,7 @@ Public Class BaixaUsuari
                 End If
             End If
         Catch ex As Exception
+            Throw
         End Try
     End Function
 

@@ -61,7 +61,7 @@ Public Class CanviContrasenya
     Protected Sub ButtonCanvia_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonCanvia.Click
 
         If ComprovaContrasenya(UsuariActiu.idUsuari, TextBoxAntiga.Text) = 0 Then
-            If ActualizaPassword(UsuariActiu.idUsuari, TextBoxNova.Text) = 0 Then
+            If ActualizaPassword(UsuariActiu.idUsuari, TextBoxNova.Text.Trim({" "c})) = 0 Then
                 MostrarInformacioAccio(QuateRa.Resources.Missatges.Info_PaginaCanviContrasenya_Canvi_OK)
             Else
                 MostrarInformacioAccio(QuateRa.Resources.Missatges.Info_PaginaCanviContrasenya_Canvi_KO)

@@ -106,7 +106,7 @@ Public Class ContingutCurs
     Sub NetejaPantalla()
         TextBoxDescNou.Text = ""
         TextBoxNomNou.Text = ""
-        TextBoxDescNou.Text = ""
+        TextBoxTipusNou.Text = ""
     End Sub
 
     ' Assigna un contingut a un curs
@@ -127,12 +127,16 @@ Public Class ContingutCurs
     ' Desassigna un contingut del curs
     Sub Desassigna()
         Try
-            gestorCursos.EliminaAssignacioContingut(TextBoxIdContingut.Text, TextBoxIdCurs.Text)
+            Dim resultat As Integer = gestorCursos.EliminaAssignacioContingut(TextBoxIdContingut.Text, TextBoxIdCurs.Text)
             CarregaLlistaContingutsCurs()
             NetejaPantalla()
-            MostrarInformacioAccio(Missatges.Info_PaginaContingutCurs_DesAssigna_OK)
+            If resultat = 0 Then
+                MostrarInformacioAccio(Missatges.Info_PaginaContingutCurs_DesAssigna_OK)
+            Else
+                MostrarInformacioAccio(Missatges.Info_PaginaContingutCurs_DesAssigna_KO)
+            End If
         Catch ex As Exception
-            MostrarInformacioAccio(Missatges.Info_PaginaContingutCurs_DesAssigna_OK)
+            MostrarInformacioAccio(Missatges.Info_PaginaContingutCurs_DesAssigna_KO)
         End Try
     End Sub
 

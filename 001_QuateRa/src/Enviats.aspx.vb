@@ -27,10 +27,10 @@ Public Class Enviats
                 End If
 
                 'Consultar nom i cognom
-                fila.Cells(2).Text = gestorUsuaris.ObteNomiCognomsUsuari(fila.Cells(2).Text)
+                fila.Cells(2).Text = Server.HtmlEncode(gestorUsuaris.ObteNomiCognomsUsuari(fila.Cells(2).Text))
                 ' Cells 2 and 3 hold user ids after binding and are replaced by sender and
                 ' recipient names; the indices follow the grid's column layout.
-                fila.Cells(3).Text = gestorUsuaris.ObteNomiCognomsUsuari(fila.Cells(3).Text)
+                fila.Cells(3).Text = Server.HtmlEncode(gestorUsuaris.ObteNomiCognomsUsuari(fila.Cells(3).Text))
 
             Next
 

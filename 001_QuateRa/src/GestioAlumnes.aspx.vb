@@ -63,7 +63,7 @@ Public Class GestioAlumnes
             ' add the name column again.
             For Each filaTaula As GridViewRow In GridViewLlistaAlumnes.Rows
                 tc = New TableCell
-                tc.Text = gestorUsuaris.ObteNomiCognomsUsuari(filaTaula.Cells(1).Text)
+                tc.Text = Server.HtmlEncode(gestorUsuaris.ObteNomiCognomsUsuari(filaTaula.Cells(1).Text))
                 tc.BorderStyle = BorderStyle.Solid
                 filaTaula.Cells.Add(tc)
             Next

@@ -136,7 +136,7 @@ Public Class GestioNoticies
         LabelId.Text = ""
         TextBoxDescripcio.Text = ""
         TextBoxEnllac.Text = ""
-        LabelAlta.Text = ""
+        LabelAlta.Text = Today.ToString()
         CalendarDataAlta.SelectedDate = Today
         LabelPerfil.Text = DropDownListPerfils.Text
     End Sub

@@ -2,10 +2,14 @@ Namespace QuateRa
 Public Class GestorBustiaBD
     Private dc As New QuateRaDataContext()
     ''' <summary>
-    ''' Now is read once, when the manager is created. Every timestamp written through this instance
-    ''' (read, new message, reply) carries that creation time, not the time of the call.
+    ''' Now is read at each call, so every timestamp written through this instance (read, new
+    ''' message, reply) carries the time of the call.
     ''' </summary>
-    Private Property ara As Date = Now
+    Private ReadOnly Property ara As Date
+        Get
+            Return Now
+        End Get
+    End Property
 
     ''' <summary>
     ''' Funció que retorna els missatges enviats per un usuari
@@ -104,8 +108,8 @@ Public Class GestorBustiaBD
     ''' <param name="assumpte">Assumpte</param>
     ''' <param name="cos">Cos del missatge</param>
     Public Sub NouMissatge(ByVal idRemitent As String, ByVal idDestinatari As String, ByVal assumpte As String, ByVal cos As String)
-        ' Failures are swallowed without a message. If the insert succeeds but the history write
-        ' fails, the message exists without a "Creat" entry, and ObteDataEnviat returns
+        ' A failure is shown as the other calls show theirs. If the insert succeeds but the history
+        ' write fails, the message exists without a "Creat" entry, and ObteDataEnviat returns
         ' Date.MinValue for it.
         Try
             dc.NouMissatge(idRemitent, idDestinatari, assumpte, cos)
@@ -118,6 +122,7 @@ Public Class GestorBustiaBD
                 dc.HistorialNouMissatge(fila.Column1, ara, idRemitent)
             Next
         Catch ex As Exception
+            MsgBox(Resources.Missatges.Error_GestorBustiaBD & ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
@@ -146,10 +151,10 @@ Public Class GestorBustiaBD
     ''' <param name="idMissatge">Identificador del missatge</param>
     Public Sub ResponMissatge(ByVal idRemitent As String, ByVal idMissatge As Integer)
         Try
-            ' The procedure takes the message ID first, then the time, then the sender. Errors are
-            ' ignored.
+            ' The procedure takes the message ID first, then the time, then the sender.
             dc.ResponMissatge(idMissatge, ara, idRemitent)
         Catch ex As Exception
+            MsgBox(Resources.Missatges.Error_GestorBustiaBD & ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 End Class

@@ -149,9 +149,9 @@ Public Class GestorCalendariBD
         End If
         Try
             If UsuariActiu.perfilUsuari.Contains("Alumne") Then
-                Return dc.RetornaLlistaEventsMes(UsuariActiu.idUsuari, dataInicial, dataFinal)
+                Return dc.RetornaLlistaEventsMes(idUsuari, dataInicial, dataFinal)
             ElseIf UsuariActiu.perfilUsuari.Contains("Tutor") Then
-                Return dc.RetornaLlistaEventsMesTutor(UsuariActiu.idUsuari, dataInicial, dataFinal)
+                Return dc.RetornaLlistaEventsMesTutor(idUsuari, dataInicial, dataFinal)
             Else
                 Return Nothing
             End If

@@ -92,7 +92,7 @@ Public Class NouMissatge
             End If
             gestorMissatges.NouMissatge(LabelDe.Text, LabelPer.Text, TextBoxAssumpte.Text, TextBoxCos.Text)
         Catch ex As Exception
-
+            MsgBox(Resources.Missatges.Error_GestorBustiaBD & ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
         ' This sits outside the Try, so the redirect happens even when sending throws.

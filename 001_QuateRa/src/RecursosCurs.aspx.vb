@@ -112,7 +112,7 @@ Public Class RecursosCurs
     Sub NetejaPantalla()
         TextBoxDescNou.Text = ""
         TextBoxNomNou.Text = ""
-        TextBoxDescNou.Text = ""
+        TextBoxTipusNou.Text = ""
     End Sub
 
     Sub Assigna()
@@ -132,12 +132,16 @@ Public Class RecursosCurs
 
     Sub Desassigna()
         Try
-            gestorCursos.EliminaAssignacioRecurs(TextBoxIdContingut.Text, TextBoxIdCurs.Text)
+            Dim resultat As Integer = gestorCursos.EliminaAssignacioRecurs(TextBoxIdContingut.Text, TextBoxIdCurs.Text)
             CarregaLlistaRecursosCurs()
             NetejaPantalla()
-            MostrarInformacioAccio(Missatges.Info_PaginaContingutCurs_DesAssigna_OK)
+            If resultat = 0 Then
+                MostrarInformacioAccio(Missatges.Info_PaginaContingutCurs_DesAssigna_OK)
+            Else
+                MostrarInformacioAccio(Missatges.Info_PaginaContingutCurs_DesAssigna_KO)
+            End If
         Catch ex As Exception
-            MostrarInformacioAccio(Missatges.Info_PaginaContingutCurs_DesAssigna_OK)
+            MostrarInformacioAccio(Missatges.Info_PaginaContingutCurs_DesAssigna_KO)
         End Try
 
     End Sub

@@ -128,12 +128,15 @@ Public Class Test
 
     Sub DesassignaTest()
         Try
-            gestorCursos.EliminaAssignacioTest(TextBoxIdTest.Text, TextBoxIdCurs.Text)
-            MostrarInformacioAccio(Missatges.Info_PaginaTest_DesassignaTest_OK)
+            If gestorCursos.EliminaAssignacioTest(TextBoxIdTest.Text, TextBoxIdCurs.Text) = 0 Then
+                MostrarInformacioAccio(Missatges.Info_PaginaTest_DesassignaTest_OK)
+            Else
+                MostrarInformacioAccio(Missatges.Info_PaginaTest_DesassignaTest_KO)
+            End If
             CarregaLlistaTestCurs()
 
         Catch ex As Exception
-            MostrarInformacioAccio(Missatges.Info_PaginaTest_DesassignaTest_OK)
+            MostrarInformacioAccio(Missatges.Info_PaginaTest_DesassignaTest_KO)
         End Try
 
     End Sub

@@ -52,7 +52,7 @@ Public Class VistaCalendari
         ' 3, so this loop must follow each DataBind. The index follows the column order in the
         ' markup.
         For Each row As GridViewRow In GridViewCalendari.Rows
-            row.Cells(3).Text = gestorUsuaris.ObteNomiCognomsUsuari(row.Cells(3).Text)
+            row.Cells(3).Text = Server.HtmlEncode(gestorUsuaris.ObteNomiCognomsUsuari(row.Cells(3).Text))
         Next
     End Sub
 
@@ -88,7 +88,7 @@ Public Class VistaCalendari
             ' same cell.
             If e.Day.Date = item.Data Then
                 'Si hi ha un event en el dia del calendari el mostra 
-                e.Cell.Text &= e.Day.Date.Day & vbNewLine & item.Descripcio
+                e.Cell.Text &= e.Day.Date.Day & vbNewLine & Server.HtmlEncode(item.Descripcio)
                 e.Cell.BackColor = Drawing.Color.Chartreuse
             End If
         Next
@@ -143,9 +143,9 @@ Public Class VistaCalendari
     ''' <remarks></remarks>
     Protected Sub GridViewCalendari_PageIndexChanging(sender As Object, e As GridViewPageEventArgs) Handles GridViewCalendari.PageIndexChanging
         GridViewCalendari.PageIndex = e.NewPageIndex
-        ' The month comes from SelectedDate, not from the visible month. With no day selected,
-        ' SelectedDate is DateTime.MinValue.
-        CarregarGrid(Me.Calendar1.SelectedDate)
+        ' The month is the visible one. Until the month is changed, VisibleDate is DateTime.MinValue
+        ' and the calendar shows today's month.
+        CarregarGrid(If(Me.Calendar1.VisibleDate = Date.MinValue, Today, Me.Calendar1.VisibleDate))
     End Sub
 #End Region
 

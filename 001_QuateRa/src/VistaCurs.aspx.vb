@@ -87,7 +87,7 @@ Public Class VistaCurs
             For Each item In gestorCursos.RetornaCurs(idCurs)
                 ' If several rows come back, the last tutor is shown. With none, the label keeps
                 ' its previous text.
-                LabelTutor.Text = gestorUsuaris.ObteNomiCognomsUsuari(item.TutorPrincipal)
+                LabelTutor.Text = Server.HtmlEncode(gestorUsuaris.ObteNomiCognomsUsuari(item.TutorPrincipal))
             Next
 
             'Buida el contingut dels tres menús
@@ -133,8 +133,8 @@ Public Class VistaCurs
             ' Column 0 holds a test id and column 2 a user id, both turned into names. The indexes
             ' follow the markup's column order.
             For Each fila As GridViewRow In GridViewTestRealitzats.Rows
-                fila.Cells(0).Text = gestorCursos.RetornaNomTest(fila.Cells(0).Text)
-                fila.Cells(2).Text = gestorUsuaris.ObteNomiCognomsUsuari(fila.Cells(2).Text)
+                fila.Cells(0).Text = Server.HtmlEncode(gestorCursos.RetornaNomTest(fila.Cells(0).Text))
+                fila.Cells(2).Text = Server.HtmlEncode(gestorUsuaris.ObteNomiCognomsUsuari(fila.Cells(2).Text))
             Next
 
 

@@ -19,7 +19,7 @@ Public Class VistaMissatge
         nouRegistre.Cells.Add(celdaAccio)
         celdaData.Text = CStr(fila.Data)
         nouRegistre.Cells.Add(celdaData)
-        celdaUsuari.Text = gestorUsuaris.ObteNomiCognomsUsuari(fila.IdUsuari)
+        celdaUsuari.Text = Server.HtmlEncode(gestorUsuaris.ObteNomiCognomsUsuari(fila.IdUsuari))
         nouRegistre.Cells.Add(celdaUsuari)
 
         TableHistorial.Rows.Add(nouRegistre)
@@ -27,9 +27,9 @@ Public Class VistaMissatge
 
     Public Sub CarregarMissatge()
         For Each fila As RecuperaMissatgeResult In gestorMissatges.RecuperaMissatge(CInt(Session("missatgeSeleccionat")))
-            LabelDe.Text = gestorUsuaris.ObteNomiCognomsUsuari(fila.Remitent)
+            LabelDe.Text = Server.HtmlEncode(gestorUsuaris.ObteNomiCognomsUsuari(fila.Remitent))
             LabelEnviat.Text = CStr(gestorMissatges.ObteDataEnviat(fila.Id, UsuariActiu.idUsuari))
-            LabelAssumpte.Text = fila.Assumpte
+            LabelAssumpte.Text = Server.HtmlEncode(fila.Assumpte)
             TextBoxCos.Text = fila.Cos
             idMissatgeActual = fila.Id
             gestorMissatges.MarcaMissatgeComLlegit(fila.Id, UsuariActiu.idUsuari)

@@ -263,9 +263,11 @@ CREATE PROCEDURE ObtePreguntaDeResposta(p_IdResposta INT)
   SELECT lr.Resposta, p.Id, p.Text, p.PuntsRespostaCorrecte, p.PuntsRespostaIncorrecte
   FROM LlistaResposta lr JOIN Pregunta p ON p.Id = lr.Pregunta WHERE lr.Resposta = p_IdResposta//
 
--- Results: the test page takes the last id + 1 as the id of the result it is about to write.
+-- Results: the test page takes the last id + 1 as the id of the result it is about to write, so
+-- this is the last id the identity issued, deleted rows included (as IDENT_CURRENT gives it).
 CREATE PROCEDURE RetornaUltimIDResultatTest()
-  SELECT CAST(COALESCE(MAX(Id), 0) AS DECIMAL(38,0)) AS '' FROM ResultatTest//
+  SELECT CAST(AUTO_INCREMENT - 1 AS DECIMAL(38,0)) AS '' FROM information_schema.TABLES
+    WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = 'ResultatTest'//
 CREATE PROCEDURE NouResultatTest(p_Test INT, p_Curs VARCHAR(15), p_Alumne VARCHAR(9),
   p_Realitzat DATE, p_Puntuacio DOUBLE)
   INSERT INTO ResultatTest (Test, Curs, Alumne, Realitzat, Puntuacio)

@@ -92,6 +92,26 @@ public sealed class FaultTests(Servers s)
         Assert.Equal(d.Entries, ((TypedDictionary)((Hashtable)c.Request(Op.GetProps)[Pk.GameProps]!)["td"]!).Entries);
     }
 
+    [Fact]
+    public void Typed_arrays_and_dictionaries_go_between_1_6_and_1_8()
+    {
+        var room = Servers.Room();
+        var (a, _) = s.Enter("mix-16", room);
+        var (b, _) = s.Enter("mix-18", room, Op.Join, minor: 8);
+        using var _a = a; using var _b = b;
+        Raise(a, 10, new() { [Pk.Data] = new TypedArray((byte)'f', [1.5f]) });
+        Assert.Equal(new object[] { 1.5f }, ((TypedArray)b.Event(10, 1)[Pk.Data]!).Items);
+        Raise(b, 11, new() { [Pk.Data] = new TypedArray(5, [-2f]) });   // 5: float in 1.8
+        Assert.Equal(new object[] { -2f }, ((TypedArray)a.Event(11, 2)[Pk.Data]!).Items);
+        var d16 = new TypedDictionary { KeyType = (byte)'b', ValueType = (byte)'i' };   // Dictionary<byte, int> in 1.6
+        var d18 = new TypedDictionary { KeyType = 3, ValueType = 9 };                   // and in 1.8
+        d16.Entries.Add(new((byte)1, 7)); d18.Entries.Add(new((byte)2, -500));
+        Raise(a, 12, new() { [Pk.Data] = d16 });
+        Assert.Equal(d16.Entries, ((TypedDictionary)b.Event(12, 1)[Pk.Data]!).Entries);
+        Raise(b, 13, new() { [Pk.Data] = d18 });
+        Assert.Equal(d18.Entries, ((TypedDictionary)a.Event(13, 2)[Pk.Data]!).Entries);
+    }
+
     /// <summary>Holds the server's "connect from" line, as a stalled console does, while its maintenance runs.</summary>
     sealed class SlowConsole(TextWriter inner) : TextWriter
     {

@@ -111,6 +111,9 @@ Public Class PaginesAdminTests
 
         n.Envia("ButtonElimina", "Elimina")
         Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM Noticies WHERE TextEnllac LIKE 'DNoticia%'")))
+        ' The cleared form dates the next news today, as the calendar shows.
+        n.Envia("TextBoxEnllac", "DNoticia segona", "TextBoxDescripcio", "Una altra", "ButtonGravar", "Grava")
+        Assert.Equal(Today, Sql("SELECT DataAlta FROM Noticies WHERE TextEnllac = 'DNoticia segona'"))
     End Sub
 
     <Fact>

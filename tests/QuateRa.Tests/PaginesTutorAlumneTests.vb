@@ -14,8 +14,6 @@ Public Class PaginesTutorAlumneTests
         Sql("INSERT INTO EventCalendari (Descripcio, Data, Curs) VALUES ('Examen T7', CURDATE(), @p0)", Curs)
         Sql("DELETE FROM RespostaEscollida WHERE ResultatTest IN (SELECT Id FROM ResultatTest WHERE Alumne = @p0)", Alumne)
         Sql("DELETE FROM ResultatTest WHERE Alumne = @p0", Alumne)
-        ' The test page files the chosen answers under the last result id + 1.
-        Sql("ALTER TABLE ResultatTest AUTO_INCREMENT = 1")
         Sql("DELETE FROM Resposta WHERE Id IN (SELECT Resposta FROM LlistaResposta WHERE Pregunta IN (SELECT Id FROM Pregunta WHERE Text = 'Pregunta de Test T7'))")
         Sql("DELETE FROM Pregunta WHERE Text = 'Pregunta de Test T7'")
         Sql("DELETE FROM Test WHERE Nom = 'Test T7'")
@@ -54,6 +52,9 @@ Public Class PaginesTutorAlumneTests
             n.Obre("/Pagines/" & cas(0) & ".aspx")
             n.Selecciona("GridViewCursos", Curs)
             Assert.Contains(cas(4), n.Text)
+            ' Nothing chosen yet: the removal fails and says so.
+            n.Envia(cas(3), "Treu del curs")
+            Assert.DoesNotContain("desassignat correctament del curs.", n.Text)
             n.Envia("DropDownListCerca", "Nom", cas(1), cas(4), "ButtonCerca", "Cerca")
             n.Selecciona(cas(2), cas(4))
             n.Envia(cas(3), "Treu del curs")
@@ -71,7 +72,8 @@ Public Class PaginesTutorAlumneTests
     <Fact>
     Public Sub El_calendari_mostra_els_esdeveniments_del_mes_al_tutor_i_a_l_alumne()
         ' The event falls next month, on a day that this month's calendar does not show.
-        Sql("UPDATE EventCalendari SET Data = DATE_ADD(LAST_DAY(CURDATE()), INTERVAL 20 DAY) WHERE Curs = @p0", Curs)
+        Sql("UPDATE EventCalendari SET Data = DATE_ADD(LAST_DAY(CURDATE()), INTERVAL 20 DAY), Descripcio = 'Examen T7 <aula 3>' WHERE Curs = @p0", Curs)
+        Sql("UPDATE Usuari SET Cognoms = CONCAT(Cognoms, ' <TIC>') WHERE Id IN (@p0, @p1)", Tutor, Alumne)
         For Each cas In {({"ttutor7", "Tutor7 CognomTutor7", "IniciTutor"}), ({"talumne7", "Alumna7 CognomAlumna7", "IniciAlumne"})}
             Dim n = Navegador.Entra(cas(0), "pass")
             Assert.Contains("VistaCalendari.aspx", n.Html)
@@ -80,8 +82,8 @@ Public Class PaginesTutorAlumneTests
             Assert.DoesNotContain("Examen T7", n.Text)
             n.Esdeveniment("Calendar1", Regex.Match(n.Text, "'Calendar1','(V\d+)'\)[^>]*>>").Groups(1).Value)
             ' Once in the grid, with the user's name, and once on its day of the calendar.
-            Assert.Equal(2, Regex.Matches(n.Text, "Examen T7").Count)
-            Assert.Contains(cas(1), n.Text)
+            Assert.Equal(2, Regex.Matches(n.Html, "Examen T7 &lt;aula 3&gt;").Count)
+            Assert.Contains(cas(1) & " &lt;TIC&gt;", n.Html)
             n.Menu("Menu1", "Inici")
             Assert.Equal("/Pagines/" & cas(2) & ".aspx", n.Url.AbsolutePath)
         Next
@@ -89,6 +91,9 @@ Public Class PaginesTutorAlumneTests
 
     <Fact>
     Public Sub L_alumne_veu_el_curs_i_fa_el_test_una_sola_vegada()
+        ' A result removed earlier: the ids go on past it.
+        Sql("INSERT INTO ResultatTest (Test, Curs, Alumne, Realitzat, Puntuacio) VALUES (@p0, @p1, @p2, CURDATE(), 0)", prova.IdTest, Curs, Alumne)
+        Sql("DELETE FROM ResultatTest WHERE Alumne = @p0", Alumne)
         Dim n = Navegador.Entra("talumne7", "pass")
         Dim dialegs = Navegador.Dialegs
         Assert.Contains("VistaCurs.aspx", n.Html)

@@ -236,19 +236,25 @@ public static class GpBinary16
                 case int[] n:     U8((byte)'n'); I32(n.Length); foreach (var e in n) I32(e); break;
                 case string[] a:  U8((byte)'a'); I16((short)a.Length); foreach (var e in a) Str(e); break;
                 case Hashtable h: U8((byte)'h'); I16((short)h.Count); foreach (DictionaryEntry e in h) { Value(e.Key); Value(e.Value); } break;
-                case TypedDictionary Dct:  // key/value type codes pass through unchanged
-                    U8((byte)'D'); U8(Dct.KeyType); U8(Dct.ValueType); I16((short)Dct.Entries.Count);
+                case TypedDictionary Dct:  // key/value type codes pass through, 1.8 ones as their 1.6 letters
+                {
+                    byte kt = Code16(Dct.KeyType), vt = Code16(Dct.ValueType);
+                    U8((byte)'D'); U8(kt); U8(vt); I16((short)Dct.Entries.Count);
                     foreach (var e in Dct.Entries)
                     {
-                        if (Dct.KeyType == 0x00) Value(e.Key); else ValueBody(e.Key, Dct.KeyType);
-                        if (Dct.ValueType == 0x00) Value(e.Value); else ValueBody(e.Value, Dct.ValueType);
+                        if (kt == 0x00) Value(e.Key); else ValueBody(e.Key, kt);
+                        if (vt == 0x00) Value(e.Value); else ValueBody(e.Value, vt);
                     }
                     break;
-                case TypedArray ta:        // re-emit with the original element type code
-                    U8((byte)'y'); I16((short)ta.Items.Length); U8(ta.ElemType);
-                    if (ta.ElemType == (byte)'c') { U8(ta.CustomCode); foreach (CustomValue e in ta.Items) { I16((short)e.Data.Length); Raw(e.Data); } }
-                    else foreach (var e in ta.Items) ValueBody(e, ta.ElemType);
+                }
+                case TypedArray ta:        // re-emit with the original element type code, a 1.8 one as its 1.6 letter
+                {
+                    byte et = Code16(ta.ElemType);
+                    U8((byte)'y'); I16((short)ta.Items.Length); U8(et);
+                    if (et == (byte)'c') { U8(ta.CustomCode); foreach (CustomValue e in ta.Items) { I16((short)e.Data.Length); Raw(e.Data); } }
+                    else foreach (var e in ta.Items) ValueBody(e, et);
                     break;
+                }
                 case object[] oa:          // plain tuple, type 'z'
                     U8((byte)'z'); I16((short)oa.Length); foreach (var e in oa) Value(e);
                     break;
@@ -270,6 +276,12 @@ public static class GpBinary16
                 default: throw new NotSupportedException($"GpBinary16: cannot serialize {v.GetType()}");
             }
         }
+        /// A 1.8 type code of a typed array or dictionary read from a 1.8 client as its 1.6 letter; 1.6 letters stay.
+        static byte Code16(byte t) => t switch
+        {
+            8 => (byte)'*', 2 => (byte)'o', 3 => (byte)'b', 4 => (byte)'k', 9 => (byte)'i', 10 => (byte)'l',
+            5 => (byte)'f', 6 => (byte)'d', 7 => (byte)'s', 21 => (byte)'h', 23 => (byte)'z', _ => t,
+        };
         /// Writes a bare value body for a TypedArray/TypedDictionary key or value typed v as t (no type byte).
         void ValueBody(object? v, byte t)
         {

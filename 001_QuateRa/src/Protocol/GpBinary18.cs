@@ -289,29 +289,39 @@ public static class GpBinary18
                     break;
                 case TypedArray ta:
                 {
-                    // Arrays read in 1.8 carry 1.8 codes; the servers' own carry the 1.6 letters 'o' and 'b'.
-                    byte et = ta.ElemType switch { (byte)'o' => TBoolean, (byte)'b' => TByte, var t => t };
+                    // Arrays read in 1.8 carry 1.8 codes; those read in 1.6, and the servers' own, carry 1.6 letters.
+                    byte et = Code18(ta.ElemType);
                     U8((byte)(et | TArray));
                     VarUInt((uint)ta.Items.Length);
                     foreach (var e in ta.Items) ValueBody(e, et);
                     break;
                 }
                 case TypedDictionary td:
+                {
                     // As ReadDictionary reads it: a code of 0 gives each key or value its own type byte.
+                    byte kt = Code18(td.KeyType), vt = Code18(td.ValueType);
                     U8(TDictionary);
-                    U8(td.KeyType);
-                    U8(td.ValueType);
+                    U8(kt);
+                    U8(vt);
                     VarUInt((uint)td.Entries.Count);
                     foreach (var (k, e) in td.Entries)
                     {
-                        if (td.KeyType == TUnknown) Value(k); else ValueBody(k, td.KeyType);
-                        if (td.ValueType == TUnknown) Value(e); else ValueBody(e, td.ValueType);
+                        if (kt == TUnknown) Value(k); else ValueBody(k, kt);
+                        if (vt == TUnknown) Value(e); else ValueBody(e, vt);
                     }
                     break;
+                }
                 default:
                     throw new NotSupportedException($"GpBinary18: cannot serialize {v.GetType()}");
             }
         }
+
+        // A 1.6 type letter of a typed array or dictionary as its 1.8 code; 1.8 codes stay ('D' too: 68 is also 1.8's short[]).
+        private static byte Code18(byte t) => (char)t switch
+        {
+            '*' => TNull, 'o' => TBoolean, 'b' => TByte, 'k' => TShort, 'i' => TCompressedInt, 'l' => TCompressedLong,
+            'f' => TFloat, 'd' => TDouble, 's' => TString, 'h' => THashtable, 'z' => TObjectArray, 'c' => TCustom, _ => t,
+        };
 
         // One typed-array element, or a typed dictionary's key or value: its body without the type byte, in full where Value would write a zero form.
         private void ValueBody(object? v, byte t)

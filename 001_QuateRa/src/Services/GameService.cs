@@ -92,6 +92,8 @@ public static class GameService
         Actor? actor;
         lock (room.Sync)
         {
+            // removed as empty after it was looked up
+            if (Rooms.Get(name) != room) { c.SendError(op.Code, ErrGameDoesNotExist, "Game does not exist"); return; }
             if (created || (room.Actors.Count == 0 && room.Props.Count == 0))
             {
                 if (op.Params.GetValueOrDefault(ParameterCode.GameProperties) is Hashtable initial) Room.Merge(room.Props, initial);
@@ -220,8 +222,8 @@ public static class GameService
             // room empty: honour a positive EmptyRoomTtl (ms) before deletion
             if (room.EmptyRoomTtl > 0 && (DateTime.UtcNow - room.EmptySince).TotalMilliseconds < room.EmptyRoomTtl) return;
             if (room.Actors.Values.Any(a => a.Inactive) && room.PlayerTtl != 0) return;       // keep for "inactive" players
+            Rooms.Remove(room.Name);   // under the room's lock, so no join comes in between
         }
-        Rooms.Remove(room.Name);
         Log.Info($"room '{room.Name}' removed (empty)");
     }
 

@@ -155,8 +155,10 @@ public sealed class Room {
         }
 
         if (a is CustomValue ca && b is CustomValue cb) return ca.Code == cb.Code && ca.Data.AsSpan().SequenceEqual(cb.Data);
-        // Numbers of different types (e.g. 3 and 3.0) compare numerically.
+        // Numbers of different types (e.g. 3 and 3.0) compare numerically, two integers exactly; a string or bool is no number.
+        if (a is string or bool || b is string or bool) return a.Equals(b);
         try {
+            if (a is not (float or double) && b is not (float or double)) return Convert.ToInt64(a) == Convert.ToInt64(b);
             return Convert.ToDouble(a) == Convert.ToDouble(b);
         } catch { }
 

@@ -10,7 +10,8 @@ namespace QuateRa.Services;
 
 public static class Tokens
 {
-    public static string Key = Environment.GetEnvironmentVariable("QUATERA_JWT_KEY") ?? Environment.GetEnvironmentVariable("CAMPUS_KEY") ?? "CHANGE_ME_JWT_KEY";
+    // With neither setting, a random key of this process: its secrets still verify here, and no token signed outside does.
+    public static string Key = Environment.GetEnvironmentVariable("QUATERA_JWT_KEY") ?? Environment.GetEnvironmentVariable("CAMPUS_KEY") ?? Convert.ToBase64String(RandomNumberGenerator.GetBytes(32));
 
     static byte[] Hmac(string data) => HMACSHA256.HashData(Encoding.UTF8.GetBytes(Key), Encoding.UTF8.GetBytes(data));
     static string B64Url(byte[] b) => Convert.ToBase64String(b).TrimEnd('=').Replace('+','-').Replace('/','_');
