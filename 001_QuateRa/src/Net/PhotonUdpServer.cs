@@ -86,7 +86,7 @@ public sealed class PhotonUdpServer
         internal readonly List<PendingAck> AckQueue = new();
         internal readonly List<OutCommand> OutQueue = new();
         internal readonly Dictionary<long, OutCommand> UnackedBySeq = new();  // reliable commands awaiting ack
-        internal readonly Dictionary<long, Fragmenter> Fragments = new();     // partial inbound reassemblies
+        internal readonly Dictionary<long, FragmentSet> Fragments = new();     // partial inbound reassemblies
         internal readonly HashSet<byte> UnknownTypesLogged = new();
         /// <summary>
         /// Byte-based inbound budget per peer, checked on every accepted packet before any command
@@ -101,7 +101,7 @@ public sealed class PhotonUdpServer
     }
 
     internal struct PendingAck { public byte Channel; public int Seq, SentTime; }
-    internal sealed class Fragmenter
+    internal sealed class FragmentSet
     {
         public int Count, Total;
         public readonly SortedDictionary<int, byte[]> Parts = new();
@@ -377,7 +377,7 @@ public sealed class PhotonUdpServer
                         DropPeer(peer, "too many partial fragments");
                         break;
                     }
-                    peer.Fragments[key] = f = new Fragmenter { Count = fragCount, Total = totalLen };
+                    peer.Fragments[key] = f = new FragmentSet { Count = fragCount, Total = totalLen };
                 }
                 // Parts are keyed by offset, so a resent fragment overwrites its slot instead of
                 // counting twice toward Count.

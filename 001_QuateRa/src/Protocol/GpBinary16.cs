@@ -81,8 +81,8 @@ public static class GpBinary16
         int[] n => "[" + string.Join(",", n) + "]",
         string[] a => "[" + string.Join(",", Array.ConvertAll(a, s => "\"" + s + "\"")) + "]",
         Hashtable h => depth > 2 ? $"{{…{h.Count}}}" : "{" + string.Join(", ", h.Cast<DictionaryEntry>().Select(e => Describe(e.Key, depth + 1) + ":" + Describe(e.Value, depth + 1))) + "}",
-        TypedDictionary D => $"D[{D.Entries.Count}]",
-        TypedArray Ta => $"{(char)Ta.ElemType}[{Ta.Items.Length}]",
+        TypedDictionary td => $"D[{td.Entries.Count}]",
+        TypedArray ta => $"{(char)ta.ElemType}[{ta.Items.Length}]",
         object[] oa => "(" + string.Join(", ", Array.ConvertAll(oa, e => Describe(e, depth + 1))) + ")",
         CustomValue cv => $"custom'{(char)cv.Code}'[{cv.Data.Length}]",
         _ => v.ToString() ?? "?",
@@ -164,7 +164,7 @@ public static class GpBinary16
             if (et == (byte)'c')
             {
                 var elemCode = U8(); var a = new object[n];
-                for (int i = 0; i < n; i++) { var m = I16(); a[i] = new CustomValue(elemCode, Bytes(m)); }
+                for (int i = 0; i < n; i++) a[i] = new CustomValue(elemCode, Bytes(I16()));
                 return new TypedArray(et, a, elemCode);
             }
             var items = new object[n];
@@ -236,11 +236,11 @@ public static class GpBinary16
                 case int[] n:     U8((byte)'n'); I32(n.Length); foreach (var e in n) I32(e); break;
                 case string[] a:  U8((byte)'a'); I16((short)a.Length); foreach (var e in a) Str(e); break;
                 case Hashtable h: U8((byte)'h'); I16((short)h.Count); foreach (DictionaryEntry e in h) { Value(e.Key); Value(e.Value); } break;
-                case TypedDictionary Dct:  // key/value type codes pass through, 1.8 ones as their 1.6 letters
+                case TypedDictionary td:  // key/value type codes pass through, 1.8 ones as their 1.6 letters
                 {
-                    byte kt = Code16(Dct.KeyType), vt = Code16(Dct.ValueType);
-                    U8((byte)'D'); U8(kt); U8(vt); I16((short)Dct.Entries.Count);
-                    foreach (var e in Dct.Entries)
+                    byte kt = Code16(td.KeyType), vt = Code16(td.ValueType);
+                    U8((byte)'D'); U8(kt); U8(vt); I16((short)td.Entries.Count);
+                    foreach (var e in td.Entries)
                     {
                         if (kt == 0x00) Value(e.Key); else ValueBody(e.Key, kt);
                         if (vt == 0x00) Value(e.Value); else ValueBody(e.Value, vt);

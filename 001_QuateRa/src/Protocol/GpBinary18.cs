@@ -142,8 +142,8 @@ public static class GpBinary18
             var d = new TypedDictionary { KeyType = keyType, ValueType = valType };
             for (int i = 0; i < n; i++)
             {
-                object? k = keyType == (byte)TUnknown ? Value() : Value(keyType);
-                object? v = valType == (byte)TUnknown ? Value() : Value(valType);
+                object? k = keyType == TUnknown ? Value() : Value(keyType);
+                object? v = valType == TUnknown ? Value() : Value(valType);
                 d.Entries.Add(new(k, v));
             }
             return d;
@@ -269,7 +269,7 @@ public static class GpBinary18
                 case int[] arr:
                     U8(TCompressedInt | TArray);
                     VarUInt((uint)arr.Length);
-                    foreach (var i in arr) { uint u = (uint)((i << 1) ^ (i >> 31)); VarUInt(u); }
+                    foreach (var i in arr) VarUInt((uint)((i << 1) ^ (i >> 31)));
                     break;
                 case Hashtable h:
                     U8(THashtable);
@@ -356,8 +356,7 @@ public static class GpBinary18
     public static GpBinary16.OperationRequest ReadOperationRequest(ReadOnlySpan<byte> body)
     {
         var r = new Reader(body);
-        byte code = r.U8();
-        return new GpBinary16.OperationRequest { Code = code, Params = r.Params() };
+        return new GpBinary16.OperationRequest { Code = r.U8(), Params = r.Params() };
     }
 
     // response = [243][type][opcode][short return][debug][params]; type 3 =
@@ -366,8 +365,8 @@ public static class GpBinary18
         IReadOnlyDictionary<byte, object?> p, bool internalOp = false)
     {
         var w = new Writer();
-        w.U8(243);
-        w.U8(internalOp ? (byte)7 : (byte)3);
+        w.U8(GpBinary16.Magic);
+        w.U8(internalOp ? GpBinary16.MsgInternalOperationResponse : GpBinary16.MsgOperationResponse);
         w.U8(opCode);
         w.I16(returnCode);
         w.Value(debug);
@@ -379,8 +378,8 @@ public static class GpBinary18
     public static byte[] EventMessage(byte eventCode, IReadOnlyDictionary<byte, object?> p)
     {
         var w = new Writer();
-        w.U8(243);
-        w.U8(4);
+        w.U8(GpBinary16.Magic);
+        w.U8(GpBinary16.MsgEvent);
         w.U8(eventCode);
         w.Params(p);
         return w.ToArray();

@@ -34,12 +34,12 @@ public sealed class PhotonCrypto
     {
         var peer = new BigInteger(clientPublicKey, true, true);
         _shared = BigInteger.ModPow(peer, _priv, Prime);
-        byte[] le = _shared.ToByteArray(true, true);          // unsigned, big-endian
-        byte[] ule = _shared.ToByteArray(true, false);        // unsigned, little-endian
-        byte[] ub = _shared.ToByteArray(false, false);        // signed, little-endian
-        byte[] fixedLe = ToFixed(_shared, 96);                // unsigned, big-endian, padded to 96 bytes
+        byte[] unsignedBe = _shared.ToByteArray(true, true);  // unsigned, big-endian
+        byte[] unsignedLe = _shared.ToByteArray(true, false); // unsigned, little-endian
+        byte[] signedLe = _shared.ToByteArray(false, false);  // signed, little-endian
+        byte[] fixedBe = ToFixed(_shared, 96);                // unsigned, big-endian, padded to 96 bytes
         _candidates = new List<byte[]>();
-        foreach (var sec in new[] { le, fixedLe, ule, ub })
+        foreach (var sec in new[] { unsignedBe, fixedBe, unsignedLe, signedLe })
         {
             byte[] k = SHA256.HashData(sec);
             if (!_candidates.Any(c => c.AsSpan().SequenceEqual(k))) _candidates.Add(k);

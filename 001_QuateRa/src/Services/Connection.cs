@@ -43,8 +43,7 @@ public sealed class Connection
 
     public void SendResponse(byte opCode, short rc, string? debug, Dictionary<byte, object?> p, bool reliable = true)
     {
-        byte[] m = Proto18 ? B18.OperationResponseMessage(opCode, rc, debug, p) : B.OperationResponseMessage(opCode, rc, debug, p);
-        Send(m, reliable);
+        Send(Proto18 ? B18.OperationResponseMessage(opCode, rc, debug, p) : B.OperationResponseMessage(opCode, rc, debug, p), reliable);
     }
     public void SendResponse(byte opCode, Dictionary<byte, object?> p)
         => SendResponse(opCode, 0, null, p);
@@ -105,7 +104,7 @@ public sealed class Connection
         Received++;
         // Needs the magic byte plus the type byte; anything shorter or with another first byte is
         // dropped.
-        if (message.Length < 2 || message[0] != 243)
+        if (message.Length < 2 || message[0] != B.Magic)
         {
             Log.Warn($"{Tag}: bad message magic {(message.Length > 0 ? message[0] : 0):x2}");
             return null;
@@ -113,12 +112,12 @@ public sealed class Connection
         byte raw = message[1];
         // The high bit flags encryption and the low seven bits carry the type, so 0x86 is an
         // encrypted type 6.
-        bool encrypted = (raw & 0x80) != 0;
+        bool encrypted = (raw & B.EncryptedFlag) != 0;
         byte type = (byte)(raw & 0x7F);
         var rest = message.AsSpan(2);
 
         // Init is handled before the encryption check, so an encryption flag on it is ignored.
-        if (type == 0)
+        if (type == B.MsgInit)
         {
             // A payload shorter than two bytes falls back to the 1.6 format.
             Proto18 = rest.Length >= 2 && rest[1] >= 8;
@@ -148,7 +147,7 @@ public sealed class Connection
             plain = rest.ToArray();
         }
 
-        if (type == 6)
+        if (type == B.MsgInternalOperationRequest)
         {
             var op = ReadOp(plain);
             // Key exchange.
@@ -173,7 +172,7 @@ public sealed class Connection
             else Log.Warn($"{Tag}: internal op {op.Code} ignored");
             return null;
         }
-        else if (type == 2)
+        else if (type == B.MsgOperationRequest)
         {
             return ReadOp(plain);
         }

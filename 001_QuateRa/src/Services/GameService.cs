@@ -293,7 +293,7 @@ public static class GameService
     /// where a player's id equals an entry. Both off normally.</summary>
     private static readonly string[] TraceRooms = (Environment.GetEnvironmentVariable("QUATERA_TRACE_ROOM") ?? "").Split(',', StringSplitOptions.RemoveEmptyEntries | StringSplitOptions.TrimEntries);
     private static readonly HashSet<string> TraceUsers = new((Environment.GetEnvironmentVariable("QUATERA_TRACE_USER") ?? "").Split(',', StringSplitOptions.RemoveEmptyEntries | StringSplitOptions.TrimEntries));
-    private static readonly string TraceRoom = TraceRooms.Length > 0 || TraceUsers.Count > 0 ? "on" : "";
+    private static readonly string Tracing = TraceRooms.Length > 0 || TraceUsers.Count > 0 ? "on" : "";
     /// <summary>True if this room should be traced: named by QUATERA_TRACE_ROOM, or one of its players is
     /// in QUATERA_TRACE_USER.</summary>
     private static bool Traced(Room room)
@@ -383,7 +383,7 @@ public static class GameService
         }
 
         // TRACE: every game event but code 28, with its sender's user id and where it's addressed
-        if (TraceRoom.Length > 0 && code != 28 && Traced(room, me))
+        if (Tracing.Length > 0 && code != 28 && Traced(room, me))
         {
             var str = ""; try { ScanState s; s.found = new List<string>(); ScanStrings(data, 0, ref s); if (s.found.Count > 0) str = " strs=[" + string.Join(" | ", s.found) + "]"; } catch { }
             Log.Info($"trace '{room.Name}' a{me.Nr} u{me.UserId}: ev {code} {op.PayloadBytes}B cache={cacheOp} recv={receivers} group={interestG} "
@@ -456,7 +456,7 @@ public static class GameService
                 if (a.Conn != null && !a.Inactive && (broadcast || !ReferenceEquals(a.Conn, c))) recipients.Add(a.Conn);
         }
         c.SendResponse(op.Code, new Dictionary<byte, object?>());   // OK
-        if (actorNr != 0 || (TraceRoom.Length > 0 && Traced(room, me)))   // trace player-prop writes
+        if (actorNr != 0 || (Tracing.Length > 0 && Traced(room, me)))   // trace player-prop writes
             Log.Info($"{c.Tag}: {(actorNr == 0 ? "room" : "player")} props on {(actorNr == 0 ? "room" : "actor " + actorNr)} [{string.Join(", ", changed.Keys.Cast<object>().Select(k => k + "=" + (changed[k] is byte[] b ? b.Length + "B" : changed[k] is string s ? s.Length + "ch" : changed[k] is Hashtable ? "table" : changed[k]?.ToString() ?? "null")))}] cas={expected != null} -> {recipients.Count} recipient(s){(broadcast ? " (broadcast)" : "")}");
         if (broadcast || recipients.Count > 0)
         {

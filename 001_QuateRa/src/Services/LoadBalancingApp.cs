@@ -42,7 +42,6 @@ public sealed class LoadBalancingApp {
         var c = (peer.Session as Connection) ?? (Connection)(peer.Session = new Connection(Server, peer));
         GpBinary16.OperationRequest? op;
         try {
-            bool _;
             op = c.Decode(message, out _);
         } catch (Exception ex) {
             // Only the first 48 bytes, or fewer for shorter messages, are logged as hex.
@@ -190,9 +189,8 @@ public sealed class LoadBalancingApp {
     }
 
     private void SendAppStats(Connection c) {
-        int peerCount = Server.PeerCount;
         c.SendEvent(226, new Dictionary<byte, object> {
-            [227] = peerCount,
+            [227] = Server.PeerCount,
             [229] = Rooms.All().Sum(r => r.ActiveCount),
             [228] = Rooms.Count,
         }, reliable: false);
@@ -213,20 +211,20 @@ public sealed class LoadBalancingApp {
                 c.InLobby = false;
                 c.SendResponse(op.Code, new Dictionary<byte, object>());
                 return;
-            case 227:
-            case 226: {
-                var gameName = op.Params.GetValueOrDefault((byte)255) as string ?? "";
+            case (byte)OperationCode.CreateGame:
+            case (byte)OperationCode.JoinGame: {
+                var gameName = op.Params.GetValueOrDefault(ParameterCode.RoomName) as string ?? "";
                 // An empty name gets a fresh GUID in "N" form (32 hex digits, no dashes).
                 if (gameName.Length == 0) gameName = Guid.NewGuid().ToString("N");
                 // Join mode 0, also used when 215 is absent, makes joining a missing room or
                 // creating an existing one an error; any other mode lets both through.
-                int joinMode = ToInt(op.Params.GetValueOrDefault((byte)215));
+                int joinMode = ToInt(op.Params.GetValueOrDefault(ParameterCode.JoinMode));
                 var room = Rooms.Get(gameName);
-                if (op.Code == 226 && room == null && joinMode == 0) {
+                if (op.Code == (byte)OperationCode.JoinGame && room == null && joinMode == 0) {
                     c.SendError(op.Code, 32758, "Game does not exist");
                     return;
                 }
-                if (op.Code == 227 && room != null && joinMode == 0) {
+                if (op.Code == (byte)OperationCode.CreateGame && room != null && joinMode == 0) {
                     c.SendError(op.Code, 32766, "A game with the specified id already exist");
                     return;
                 }
@@ -249,13 +247,13 @@ public sealed class LoadBalancingApp {
                 c.SendResponse(op.Code, new Dictionary<byte, object> {
                     [230] = $"{PublicHost}:{GamePort}",
                     [221] = Tokens.MintSecret(c.UserId!, c.NickName),
-                    [255] = gameName,
+                    [ParameterCode.RoomName] = gameName,
                 });
-                Log.Info($"{c.Tag}: {(op.Code == 227 ? "create" : "join")} '{gameName}' -> game server");
+                Log.Info($"{c.Tag}: {(op.Code == (byte)OperationCode.CreateGame ? "create" : "join")} '{gameName}' -> game server");
                 return;
             }
             case 225: {
-                var expected = op.Params.GetValueOrDefault((byte)248) as Hashtable;
+                var expected = op.Params.GetValueOrDefault(ParameterCode.GameProperties) as Hashtable;
                 Room? match = null;
                 // Rooms.All() is a snapshot; the first open, visible, non-full room matching the
                 // expected properties is picked.
@@ -270,7 +268,7 @@ public sealed class LoadBalancingApp {
                 c.SendResponse(op.Code, new Dictionary<byte, object> {
                     [230] = $"{PublicHost}:{GamePort}",
                     [221] = Tokens.MintSecret(c.UserId!, c.NickName),
-                    [255] = match.Name,
+                    [ParameterCode.RoomName] = match.Name,
                 });
                 return;
             }
@@ -280,14 +278,14 @@ public sealed class LoadBalancingApp {
             }
             case 222: {
                 // A missing or non-string[] key 1 yields empty result arrays.
-                var names2 = op.Params.GetValueOrDefault((byte)1) as string[] ?? Array.Empty<string>();
-                var contains = new bool[names2.Length];
-                var current = new string[names2.Length];
-                for (int i = 0; i < names2.Length; i++) {
+                var userIds = op.Params.GetValueOrDefault((byte)1) as string[] ?? Array.Empty<string>();
+                var contains = new bool[userIds.Length];
+                var current = new string[userIds.Length];
+                for (int i = 0; i < userIds.Length; i++) {
                     current[i] = "";
                     foreach (var room in Rooms.All()) {
                         Actor? actor;
-                        lock (room.Sync) actor = room.FindByUserId(names2[i]);
+                        lock (room.Sync) actor = room.FindByUserId(userIds[i]);
                         // Only active actors count; an inactive player is reported as not in any
                         // room.
                         if (actor is { Inactive: false }) {
@@ -334,15 +332,15 @@ public sealed class LoadBalancingApp {
             var info = new Hashtable();
             // The Hashtable indexer returns null for a missing key, so a room without key 250
             // lists only the fixed entries.
-            if (room.Props[(byte)250] is string[] lobby) {
+            if (room.Props[GameProp.PropsListedInLobby] is string[] lobby) {
                 foreach (var k in lobby) if (room.Props.ContainsKey(k)) info[k] = room.Props[k];
             }
 
-            info[(byte)252] = (byte)room.ActiveCount;
+            info[GameProp.PlayerCount] = (byte)room.ActiveCount;
             // Clamping keeps the byte cast from wrapping values above 255.
-            info[(byte)255] = (byte)Math.Clamp(room.MaxPlayers, 0, 255);
-            info[(byte)253] = room.IsOpen;
-            info[(byte)254] = room.IsVisible;
+            info[GameProp.MaxPlayers] = (byte)Math.Clamp(room.MaxPlayers, 0, 255);
+            info[GameProp.IsOpen] = room.IsOpen;
+            info[GameProp.IsVisible] = room.IsVisible;
             list[room.Name] = info;
         }
 

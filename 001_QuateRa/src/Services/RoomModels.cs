@@ -64,12 +64,12 @@ public sealed class Room {
     /// <summary>
     /// Missing or non-byte/int values give 0, which the master treats as unlimited.
     /// </summary>
-    public int MaxPlayers => Props[(byte)255] switch { byte b => b, int i => i, _ => 0 };
+    public int MaxPlayers => Props[GameProp.MaxPlayers] switch { byte b => b, int i => i, _ => 0 };
     /// <summary>
     /// Missing or non-bool values count as open; IsVisible below follows the same rule.
     /// </summary>
-    public bool IsOpen => Props[(byte)253] is bool b ? b : true;
-    public bool IsVisible => Props[(byte)254] is bool b ? b : true;
+    public bool IsOpen => Props[GameProp.IsOpen] is bool b ? b : true;
+    public bool IsVisible => Props[GameProp.IsVisible] is bool b ? b : true;
 
     /// <summary>Number of active actors; inactive ones are not counted.</summary>
     public int ActiveCount => Actors.Values.Count(a => !a.Inactive);
@@ -86,11 +86,11 @@ public sealed class Room {
         var h = new Hashtable();
         foreach (DictionaryEntry e in Props) h[e.Key] = e.Value;
         // These two keys always overwrite any stored value.
-        h[(byte)248] = MasterClientId;
-        h[(byte)252] = (byte)ActiveCount;
+        h[GameProp.MasterClientId] = MasterClientId;
+        h[GameProp.PlayerCount] = (byte)ActiveCount;
         // The open/visible two are always present on the client.
-        if (!h.ContainsKey((byte)253)) h[(byte)253] = true;
-        if (!h.ContainsKey((byte)254)) h[(byte)254] = true;
+        if (!h.ContainsKey(GameProp.IsOpen)) h[GameProp.IsOpen] = true;
+        if (!h.ContainsKey(GameProp.IsVisible)) h[GameProp.IsVisible] = true;
         return h;
     }
 
@@ -107,9 +107,9 @@ public sealed class Room {
         foreach (DictionaryEntry e in a.Props) h[e.Key] = e.Value;
         // Keys 253 and 254 always overwrite the actor's own props; 255 is filled with "" only when
         // absent.
-        h[(byte)253] = a.UserId;
-        h[(byte)254] = a.Inactive;
-        if (!h.ContainsKey((byte)255)) h[(byte)255] = "";
+        h[PlayerProp.UserId] = a.UserId;
+        h[PlayerProp.IsInactive] = a.Inactive;
+        if (!h.ContainsKey(PlayerProp.NickName)) h[PlayerProp.NickName] = "";
         return h;
     }
 

@@ -25,8 +25,8 @@ public static class Tokens
         if (p.Length != 3) return null;
         try
         {
-            var exp = B64Url(Hmac(p[0] + "." + p[1]));
-            if (!CryptographicOperations.FixedTimeEquals(Encoding.ASCII.GetBytes(exp), Encoding.ASCII.GetBytes(p[2])))
+            var expected = B64Url(Hmac(p[0] + "." + p[1]));
+            if (!CryptographicOperations.FixedTimeEquals(Encoding.ASCII.GetBytes(expected), Encoding.ASCII.GetBytes(p[2])))
                 return null;
             using var doc = JsonDocument.Parse(FromB64Url(p[1]));
             var root = doc.RootElement;
