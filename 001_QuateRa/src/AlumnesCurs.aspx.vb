@@ -86,7 +86,6 @@ Public Class AlumnesCurs
 
     Public Sub CarregaLlistaAlumnesCurs()
         Try
-            Dim resultat As Integer = 1
             GridViewAlumnesCurs.DataSource = gestorCursos.RetornaLlistaAlumnesCurs(TextBoxIdCurs.Text)
             GridViewAlumnesCurs.DataBind()
             ' The id comes from a text box, so it is encoded before it goes into the caption.

@@ -35,11 +35,11 @@ Public Class Avaluacio
             GridViewTestRealitzats.DataSource = gestorCursos.RetornaLlistaTestRealitzatsAlumne(UsuariActiu.idUsuari)
             GridViewTestRealitzats.DataBind()
             For Each row As GridViewRow In GridViewTestRealitzats.Rows
-                Dim cellPreguntes As New TableCell
+                Dim cellNomTest As New TableCell
                 ' Column 1 holds the test id; the test name goes in a new cell appended at the end
                 ' of the row.
-                cellPreguntes.Text = Server.HtmlEncode(gestorCursos.RetornaNomTest(CInt(row.Cells(1).Text)))
-                row.Cells.Add(cellPreguntes)
+                cellNomTest.Text = Server.HtmlEncode(gestorCursos.RetornaNomTest(CInt(row.Cells(1).Text)))
+                row.Cells.Add(cellNomTest)
                 ' Column 3 holds the reviewer's user id after DataBind and is overwritten with
                 ' that user's full name, so this must run after binding, and the index must match
                 ' the grid's column layout.

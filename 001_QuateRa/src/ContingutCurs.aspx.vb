@@ -69,8 +69,6 @@ Public Class ContingutCurs
 
     Sub CarregaLlistaContingutsCurs()
         Try
-            Dim i = 1
-
             GridViewLlistaContinguts.DataSource = gestorCursos.RetornaLlistaContingutsCurs(TextBoxIdCurs.Text)
             GridViewLlistaContinguts.DataBind()
 
@@ -83,7 +81,7 @@ Public Class ContingutCurs
     Sub MostrarInformacioAccio(msg As String)
         LabelInfo.Text = msg
         LabelInfo.Visible = True
-        Timer1.Enabled = 1
+        Timer1.Enabled = True
     End Sub
     ' Carrega en el Gridview dels rsultats de la cerca
     Sub CarregaResultatCercaContinguts()
@@ -114,7 +112,7 @@ Public Class ContingutCurs
         Try
             Dim resultat = gestorCursos.AssignaContingut(TextBoxIdContingut.Text, TextBoxIdCurs.Text)
 
-            If CInt(resultat) = 0 Then
+            If resultat = 0 Then
                 MostrarInformacioAccio(Missatges.Info_PaginaContingutCurs_Assigna_OK)
             End If
 
@@ -153,7 +151,7 @@ Public Class ContingutCurs
 
     Protected Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         LabelInfo.Visible = False
-        Timer1.Enabled = 0
+        Timer1.Enabled = False
     End Sub
 
     Protected Sub ButtonAfegir_Click(sender As Object, e As EventArgs) Handles ButtonAfegir.Click

@@ -53,7 +53,6 @@ Public Class GestioAlumnes
         Dim tc As TableCell
 
         Try
-            Dim numeroLinia As Integer = 1
             GridViewLlistaAlumnes.DataSource = gestorCursos.RetornaLlistaAlumnesCurs(TextBoxIdCurs.Text)
             GridViewLlistaAlumnes.DataBind()
 

@@ -170,7 +170,7 @@ Public Class GestioNoticies
 
 #End Region
 
-    Protected Sub TextBox2_TextChanged(sender As Object, e As EventArgs) Handles TextBoxDescripcio.TextChanged
+    Protected Sub TextBoxDescripcio_TextChanged(sender As Object, e As EventArgs) Handles TextBoxDescripcio.TextChanged
 
     End Sub
 

@@ -140,8 +140,7 @@ Public Class GestorCalendariBD
         ' strings. The String-to-Date conversion uses the current culture, which must read the
         ' first part as the day. These conversions run before the Try, so a failure reaches the
         ' caller instead of a MsgBox.
-        Dim d As String = "01/"
-        Dim dataInicial As Date = d & data.Month.ToString & "/" & data.Year.ToString
+        Dim dataInicial As Date = "01/" & data.Month.ToString & "/" & data.Year.ToString
         Dim dataFinal As Date = "01" & "/" & data.AddMonths(1).Month.ToString & "/" & data.Year.ToString
         'no és un gran hackeo però funciona
         If dataFinal.Month.Equals(1) Then

@@ -15,28 +15,27 @@ Public Class GestorUsuarisBD
 
         ' aquest mètode afegeix en BD un nou usuari
 
-        Dim canvi As String
+        Dim nomUsuari As String
 
-        ' obtenim el canvi de curs automàtic que serà inalterable
-        ' afegit la inicial del nom i els 8 primers del cognom
+        ' obtenim el nom d'usuari, que serà inalterable:
+        ' la inicial del nom i els 8 primers del cognom
 
-        canvi = Left(nom, 1) & Left(cognoms, 8)
+        nomUsuari = Left(nom, 1) & Left(cognoms, 8)
 
-        Dim curs As String
-        Dim nomUser As String
+        Dim contrasenya As String
 
-        'Construim el nom d'usuari sense Espais per evitar problemes
+        'Construim la contrasenya inicial sense Espais per evitar problemes
 
-        Dim PrefixUser As String = "Campus"
+        Dim PrefixContrasenya As String = "Campus"
         Dim AnyUsuari As Integer = Year(Today())
-        nomUser = PrefixUser & AnyUsuari.ToString
+        contrasenya = PrefixContrasenya & AnyUsuari.ToString
 
 
         Try
 
             ' invocació al procediment exportat Nou usuari
 
-            dc.InsertaUsuario(id, nom, cognoms, dir, tel, mail, alta, perfil, canvi, nomUser)
+            dc.InsertaUsuario(id, nom, cognoms, dir, tel, mail, alta, perfil, nomUsuari, contrasenya)
 
             ' retornem 0 per a dir que no ha skitat error
 

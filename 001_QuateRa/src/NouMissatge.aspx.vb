@@ -187,7 +187,7 @@ Public Class NouMissatge
     ''' <param name="sender">Indica l'objecte que ha sol·licitat l'obertura de la pàgina.</param>
     ''' <param name="e">Event que va propagar la crida. Conté dades que permeten expresar els seus valors.</param>
     ''' <remarks></remarks>
-    Protected Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonEnvia.Click
+    Protected Sub ButtonEnvia_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonEnvia.Click
 
         If ValidarMissatge() Then
             EnviarMissatge()

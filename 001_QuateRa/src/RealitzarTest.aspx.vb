@@ -74,10 +74,7 @@ Public Class RealitzarTest
             ' before AfegirResultatTest stores the result row.
             For Each resultatTest In gestorCursos.retornaUltimIdResultatTest
 
-                Dim valorIncrementResultatTest As Decimal = CDec(1)
-                Dim resultatTestMesUn As New Nullable(Of Decimal)
-                resultatTestMesUn = DirectCast(resultatTest.Column1, Decimal?) + valorIncrementResultatTest
-                idResultatTest = CInt(resultatTestMesUn)
+                idResultatTest = CInt(resultatTest.Column1 + 1)
             Next
 
             For Each preguntaHTML In PlaceHolderContingut.Controls

@@ -43,9 +43,9 @@ Public Class RecursosCurs
         Dim row As GridViewRow = GridViewCursos.SelectedRow
 
         Try
-            For Each RetornaCursResult In gestorCursos.RetornaCurs(row.Cells(1).Text)
-                TextBoxIdCurs.Text = RetornaCursResult.Id
-                TextBoxNomCurs.Text = RetornaCursResult.Nom
+            For Each curs In gestorCursos.RetornaCurs(row.Cells(1).Text)
+                TextBoxIdCurs.Text = curs.Id
+                TextBoxNomCurs.Text = curs.Nom
             Next
             CarregaLlistaRecursosCurs()
 
@@ -60,11 +60,11 @@ Public Class RecursosCurs
         Dim row As GridViewRow = GridViewRecursos.SelectedRow
 
         Try
-            For Each RetornaRecursResult In gestorCursos.RetornaRecurs(row.Cells(1).Text)
-                TextBoxIdContingut.Text = RetornaRecursResult.Id
-                TextBoxDescNou.Text = RetornaRecursResult.Descripcio
-                TextBoxNomNou.Text = RetornaRecursResult.Nom
-                TextBoxTipusNou.Text = RetornaRecursResult.Tipus
+            For Each recurs In gestorCursos.RetornaRecurs(row.Cells(1).Text)
+                TextBoxIdContingut.Text = recurs.Id
+                TextBoxDescNou.Text = recurs.Descripcio
+                TextBoxNomNou.Text = recurs.Nom
+                TextBoxTipusNou.Text = recurs.Tipus
             Next
 
         Catch ex As Exception
@@ -75,8 +75,6 @@ Public Class RecursosCurs
 
     Sub CarregaLlistaRecursosCurs()
         Try
-            Dim linia = 1
-
             GridViewLlistaRecursos.DataSource = gestorCursos.RetornaLlistaRecursosCurs(TextBoxIdCurs.Text)
             GridViewLlistaRecursos.DataBind()
             GridViewLlistaRecursos.Caption = "Llista recursos del curs " + TextBoxIdCurs.Text

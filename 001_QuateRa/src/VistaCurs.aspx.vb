@@ -175,7 +175,7 @@ Public Class VistaCurs
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Protected Sub DropDownList1_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DropDownListCursos.SelectedIndexChanged
+    Protected Sub DropDownListCursos_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DropDownListCursos.SelectedIndexChanged
 
         CarregaContingutCurs(DropDownListCursos.SelectedValue)
 
