@@ -186,7 +186,7 @@ Public Class RetornaUsuariAutenticatResult
             Return Me._DataAlta
         End Get
         Set
-            If ((Date.Compare(Me._DataAlta, value) = 0)  _
+            If ((Me._DataAlta = value)  _
                         = false) Then
                 Me._DataAlta = value
             End If
@@ -355,7 +355,7 @@ Public Class RetornaUsuariResult
             Return Me._DataAlta
         End Get
         Set
-            If ((Date.Compare(Me._DataAlta, value) = 0)  _
+            If ((Me._DataAlta = value)  _
                         = false) Then
                 Me._DataAlta = value
             End If
@@ -520,7 +520,7 @@ Public Class RetornaNoticiaResult
             Return Me._DataAlta
         End Get
         Set
-            If ((Date.Compare(Me._DataAlta, value) = 0)  _
+            If ((Me._DataAlta = value)  _
                         = false) Then
                 Me._DataAlta = value
             End If
@@ -599,7 +599,7 @@ Public Class RetornaLlistaNoticiesResult
             Return Me._DataAlta
         End Get
         Set
-            If ((Date.Compare(Me._DataAlta, value) = 0)  _
+            If ((Me._DataAlta = value)  _
                         = false) Then
                 Me._DataAlta = value
             End If
@@ -678,7 +678,7 @@ Public Class RetornaLlistaNoticiesPerfilResult
             Return Me._DataAlta
         End Get
         Set
-            If ((Date.Compare(Me._DataAlta, value) = 0)  _
+            If ((Me._DataAlta = value)  _
                         = false) Then
                 Me._DataAlta = value
             End If
@@ -733,7 +733,7 @@ Public Class RetornaLlistaEventsCursResult
             Return Me._Data
         End Get
         Set
-            If ((Date.Compare(Me._Data, value) = 0)  _
+            If ((Me._Data = value)  _
                         = false) Then
                 Me._Data = value
             End If
