@@ -17,9 +17,9 @@ Namespace My
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString),  _
          Global.System.Configuration.DefaultSettingValueAttribute("QuateRaConnectionString")>  _
-        Public ReadOnly Property Setting() As String
+        Public ReadOnly Property QuateRaConnectionString() As String
             Get
-                Return CType(Me("Setting"),String)
+                Return CType(Me("QuateRaConnectionString"),String)
             End Get
         End Property
     End Class
